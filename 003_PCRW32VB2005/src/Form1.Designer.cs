@@ -1,0 +1,718 @@
+#pragma warning disable 0169
+#pragma warning disable 0414
+#pragma warning disable 8602
+#pragma warning disable 8625
+
+using System;
+using System.Drawing;
+using Microsoft.VisualBasic.CompilerServices;
+using Microsoft.VisualBasic;
+using System.Diagnostics;
+using System.Runtime.InteropServices;
+using System.Windows.Forms;
+using static Microsoft.VisualBasic.CompilerServices.Utils;
+
+namespace PCRW32_VB2005
+{
+	[DesignerGenerated()]
+	internal partial class Form1 : System.Windows.Forms.Form
+	{
+		public void ReceiveBinaryReport_Click(object eventSender, System.EventArgs eventArgs)
+		{
+			short ComDataLenRes = default;
+			IntPtr HData = default;
+			short lramR = default;
+			string ResDataStr = "";
+			SendFlag = 0;
+			rbrResData.Text = "";
+			rbrDataLenRes.Text = "";
+			short i;
+			short retVal = 0;
+			byte[] comData;
+			string result = "";
+			RetMsgInitialize();
+			if (Conversions.ToDouble(rbrResDataLen.Text) != 0)
+			{
+				comData = new byte[Convert.ToInt16(Convert.ToInt16(Math.Round(Conversion.Val(rbrResDataLen.Text))) + 1)];
+			}
+			else
+			{
+				comData = new byte[2];
+			}
+			ReceiveBinaryReport.Enabled = false;
+			try
+			{
+				HData = Marshal.AllocHGlobal(4096);
+				lramR = (short) (crwReceiveBinaryReport(Convert.ToInt16(Math.Round(Conversion.Val(rbrPortNo.Text))), (int) Math.Round(Conversion.Val(rbrTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbrRetryCount.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrDSRCheck.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrCTSCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbrResDataLen.Text))), ref ComDataLenRes));
+				comData = new byte[ComDataLenRes - 1 + 1];
+				Marshal.Copy(HData, comData, 0, ComDataLenRes);
+			}
+			catch (Exception exc)
+			{
+				ProjectData.SetProjectError(exc);
+				BaseLib.ExceptionCatch(exc);
+				ProjectData.ClearProjectError();
+			}
+			finally
+			{
+				Marshal.FreeHGlobal(HData);
+			}
+			ReceiveBinaryReport.Enabled = true;
+			int ForEndVar1 = ComDataLenRes - 1;
+			for (i = 0; i <= ForEndVar1; i++)
+			{
+				result = result + Strings.Right("0" + Conversion.Hex(comData[i]), 2);
+			}
+
+			rbrResData.Text = result;
+			ToolTip1.SetToolTip(rbrResData, result);
+			rbrDataLenRes.Text = Conversions.ToString(ComDataLenRes);
+			string resText = ReceiveBinaryReport.Text;
+			DisplayResult(lramR, ref resText);
+			ReceiveBinaryReport.Text = resText;
+		}
+
+		private void SendBinaryDataQR_Click(object eventSender, System.EventArgs eventArgs)
+		{
+			RetMsgInitialize();
+			if (CheckUHF.CheckState == System.Windows.Forms.CheckState.Checked)
+			{
+				SendFlag = 2;
+			}
+			else
+			{
+				SendFlag = 0;
+			}
+			object charPos = default;
+			object loopState = default;
+			short cnt = default;
+			byte[] comSendData;
+			object ret1;
+			if (Strings.Len(sbdqSendData.Text) % 2 != 0)
+			{
+				Interaction.MsgBox("偶数ではありません");
+			}
+			else
+			{
+				RetVal.Text = "";
+				if (Operators.CompareString(sbdqSendData.Text, "", false) != 0)
+				{
+					cnt = Convert.ToInt16(Math.Round(Strings.Len(sbdqSendData.Text) / 2.0d));
+					comSendData = new byte[cnt + 1];
+					short dataCnt = 1;
+					if (ObjectFlowControl.ForLoopControl.ForLoopInitObj(charPos, 1, Strings.Len(sbdqSendData.Text), 2, ref loopState, ref charPos))
+					{
+						do
+						{
+							string hexPair = Strings.Mid(sbdqSendData.Text, Conversions.ToInteger(charPos), 2);
+							byte dataTo = Conversions.ToByte("&H" + hexPair);
+							comSendData[dataCnt] = dataTo;
+							dataCnt = (short) (dataCnt + 1);
+						}
+						while (ObjectFlowControl.ForLoopControl.ForNextCheckObj(charPos, loopState, ref charPos));
+					}
+				}
+				else
+				{
+					comSendData = new byte[2];
+				}
+				SendBinaryDataQR.Enabled = false;
+				ret1 = crwSendBinaryDataQR(Convert.ToInt16(Math.Round(Conversion.Val(sbdqPortNo.Text))), (int) Math.Round(Conversion.Val(sbdqTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(sbdqDSRCheck.Text))), Convert.ToInt16(Math.Round(Conversion.Val(sbdqCTSCheck.Text))), comSendData, cnt);
+				SendBinaryDataQR.Enabled = true;
+				string resText = SendBinaryDataQR.Text;
+				DisplayResult(Conversions.ToShort(ret1), ref resText);
+				SendBinaryDataQR.Text = resText;
+				if (Operators.ConditionalCompareObjectEqual(ret1, (short) 0, false))
+				{
+					if (OpSendBinaryDataQR[1].Checked)
+					{
+						ReceiveBinaryData.Enabled = false;
+						if (Conversion.Val(TxtTimeSendBinaryDataQR.Text) != 0)
+						{
+							PauseTimems = (float) (Conversion.Val(TxtTimeSendBinaryDataQR.Text) / 1000.0d);
+							Pause(ref PauseTimems);
+						}
+						ReceiveBinaryData_Click(ReceiveBinaryData, new System.EventArgs());
+						ReceiveBinaryData.Enabled = true;
+						
+					}
+					else if (OpSendBinaryDataQR[2].Checked)
+					{
+						SSTab1.SelectedIndex = 4;
+						SetCommEventProc.Enabled = false;
+						cepCheckAll.CheckState = System.Windows.Forms.CheckState.Unchecked;
+						cepCheck[0].CheckState = System.Windows.Forms.CheckState.Checked;
+						cepCheck[2].CheckState = System.Windows.Forms.CheckState.Checked;
+						cepCheck[3].CheckState = System.Windows.Forms.CheckState.Checked;
+						cepCheck[4].CheckState = System.Windows.Forms.CheckState.Checked;
+						cepCheck[6].CheckState = System.Windows.Forms.CheckState.Checked;
+						cepCheck[8].CheckState = System.Windows.Forms.CheckState.Checked;
+						cepEntry.Checked = true;
+						OpEVT_RXCHAR_Return[3].Checked = true;
+						
+						if (Conversion.Val(TxtTimeSendBinaryDataQR.Text) != 0)
+						{
+							PauseTimems = (float) (Conversion.Val(TxtTimeSendBinaryDataQR.Text) / 1000.0d);
+							Pause(ref PauseTimems);
+						}
+						SetCommEventProc_Click(SetCommEventProc, new System.EventArgs());
+						SetCommEventProc.Enabled = true;
+						
+					}
+				}
+			}
+		}
+		
+		public void ReceiveBinaryData_Click(object eventSender, System.EventArgs eventArgs)
+		{
+			short ComDataLenRes = default;
+			IntPtr HData = default;
+			short lramR = default;
+			SendFlag = 0;
+			short i;
+			short retVal = 0;
+			rbdResData.Text = "";
+			rbdDataLenRes.Text = "";
+			byte[] comData;
+			string result = "";
+			RetMsgInitialize();
+			if (Conversions.ToDouble(rbdResDataLen.Text) != 0)
+			{
+				comData = new byte[Convert.ToInt16(Convert.ToInt16(Math.Round(Conversion.Val(rbdResDataLen.Text))) + 1)];
+			}
+			else
+			{
+				comData = new byte[2];
+			}
+			ReceiveBinaryData.Enabled = false;
+			try
+			{
+				HData = Marshal.AllocHGlobal(4096);
+				lramR = (short) (crwReceiveBinaryData(Convert.ToInt16(Math.Round(Conversion.Val(rbdPortNo.Text))), (int) Math.Round(Conversion.Val(rbdTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbdDSRCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbdResDataLen.Text))), ref ComDataLenRes));
+				comData = new byte[ComDataLenRes - 1 + 1];
+				Marshal.Copy(HData, comData, 0, ComDataLenRes);
+			}
+			catch (Exception exc)
+			{
+				ProjectData.SetProjectError(exc);
+				BaseLib.ExceptionCatch(exc);
+				ProjectData.ClearProjectError();
+			}
+			finally
+			{
+				Marshal.FreeHGlobal(HData);
+			}
+			ReceiveBinaryData.Enabled = true;
+			int ForEndVar3 = ComDataLenRes - 1;
+			for (i = 0; i <= ForEndVar3; i++)
+			{
+				result = result + Strings.Right("0" + Conversion.Hex(comData[i]), 2);
+			}
+
+			rbdResData.Text = result;
+			ToolTip1.SetToolTip(rbdResData, result);
+			rbdDataLenRes.Text = Conversions.ToString(ComDataLenRes);
+			string resText = ReceiveBinaryData.Text;
+			DisplayResult(lramR, ref resText);
+			ReceiveBinaryData.Text = resText;
+		}
+
+		private void ComDSRCTSsw_Click(System.Object sender, System.EventArgs e)
+		{
+			short retVal;
+			short lramR = 0, lramR2 = 0;
+
+			RetVal.Text = "";
+			short intPortNo = Convert.ToInt16(Math.Round(Conversion.Val(cpPortNo.Text)));
+
+			if (ChDSRsw.Checked)
+			{
+				lramR2 = 1;
+			}
+			else if (ChDSRsw.Checked == false)
+			{
+				lramR2 = 0;
+			}
+
+			if (ChCTSsw.Checked)
+			{
+				lramR = 1;
+			}
+			else if (ChCTSsw.Checked == false)
+			{
+				lramR = 0;
+			}
+			retVal = Convert.ToInt16(crwComDSRCTSsw(intPortNo, lramR2, lramR));
+			if (retVal == 0)
+			{
+				scrDSRCheck.Text = lramR2.ToString();
+				scDSRCheck.Text = lramR2.ToString();
+				rrDSRCheck.Text = lramR2.ToString();
+				sdDSRCheck.Text = lramR2.ToString();
+				DSRCheck.Text = lramR2.ToString();
+				sbcDSRCheck.Text = lramR2.ToString();
+				sbcCTSCheck.Text = lramR.ToString();
+				sbdDSRCheck.Text = lramR2.ToString();
+				sbdCTSCheck.Text = lramR.ToString();
+				rbrDSRCheck.Text = lramR2.ToString();
+				rbrCTSCheck.Text = lramR.ToString();
+				sbdqDSRCheck.Text = lramR2.ToString();
+				sbdqCTSCheck.Text = lramR.ToString();
+				rbdDSRCheck.Text = lramR2.ToString();
+				sdrrDSRCheck.Text = lramR2.ToString();
+				sdbccDSRCheck.Text = lramR2.ToString();
+				rdbccDSRCheck.Text = lramR2.ToString();
+				rdbcchfDSRCheck.Text = lramR2.ToString();
+			}
+			string funcName = "crwComDSRCTSsw";
+			DisplayResult(retVal, ref funcName);
+		}
+
+		private void SetResponseEventProc_Click(object eventSender, System.EventArgs eventArgs)
+		{
+			RetMsgInitialize();
+			int lngMask;
+			if (repCheckAll.CheckState == System.Windows.Forms.CheckState.Checked) {
+				lngMask = -1;
+			} else {
+				lngMask = 0;
+				if (repCheck[0].CheckState == System.Windows.Forms.CheckState.Checked) {
+					lngMask = checked(lngMask + 1);
+				}
+				if (repCheck[1].CheckState == System.Windows.Forms.CheckState.Checked) {
+					lngMask = checked(lngMask + 2);
+				}
+				if (repCheck[2].CheckState == System.Windows.Forms.CheckState.Checked) {
+					lngMask = checked(lngMask + 4);
+				}
+				if (repCheck[3].CheckState == System.Windows.Forms.CheckState.Checked) {
+					lngMask = checked(lngMask + 256);
+				}
+				if (repCheck[4].CheckState == System.Windows.Forms.CheckState.Checked) {
+					lngMask = checked(lngMask + 512);
+				}
+				if (repCheck[5].CheckState == System.Windows.Forms.CheckState.Checked) {
+					lngMask = checked(lngMask + 1024);
+				}
+				if (repCheck[6].CheckState == System.Windows.Forms.CheckState.Checked) {
+					lngMask = checked(lngMask + 2048);
+				}
+				if (repCheck[7].CheckState == System.Windows.Forms.CheckState.Checked) {
+					lngMask = checked(lngMask + 4096);
+				}
+				if (repCheck[8].CheckState == System.Windows.Forms.CheckState.Checked) {
+					lngMask = checked(lngMask + 8192);
+				}
+				if (repCheck[9].CheckState == System.Windows.Forms.CheckState.Checked) {
+					lngMask = checked(lngMask + 8);
+				}
+			}
+			short retVal = default;
+			if (repEntry.Checked)
+			{
+				SetResponseEventProc.Enabled = false;
+				ResponseEventCallBack = new ResponseEventDelegate(ResponseEvent);
+				retVal = Convert.ToInt16(crwSetResponseEventProc(Convert.ToInt16(Math.Round(Conversion.Val(repPortNo.Text))), (short) Math.Round(Conversion.Val(repRecMode.Text)), (int) Math.Round(Conversion.Val(repTimeOut.Text)), ResponseEventCallBack, 0, lngMask));
+				SetResponseEventProc.Enabled = true;
+			}
+			else if (repCancel.Checked)
+			{
+				SetResponseEventProc.Enabled = false;
+				retVal = Convert.ToInt16(crwSetResponseEventProc(Convert.ToInt16(Math.Round(Conversion.Val(repPortNo.Text))), (short) Math.Round(Conversion.Val(repRecMode.Text)), (int) Math.Round(Conversion.Val(repTimeOut.Text)), null, 0, lngMask));
+				SetResponseEventProc.Enabled = true;
+			}
+			string resText = SetResponseEventProc.Text;
+			DisplayResult(retVal, ref resText);
+			SetResponseEventProc.Text = resText;
+		}
+		
+		private void SetReceiveBinaryEventProc_Click(object eventSender, System.EventArgs eventArgs)
+		{
+			RetMsgInitialize();
+			int lngMask;
+			if (rbepCheckALL.CheckState == System.Windows.Forms.CheckState.Checked)
+			{
+				lngMask = -1;
+			}
+			else
+			{
+				lngMask = 0;
+				if (rbepCheck[0].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 1);
+				}
+				if (rbepCheck[1].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 256);
+				}
+				if (rbepCheck[2].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 512);
+				}
+				if (rbepCheck[3].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 1024);
+				}
+				if (rbepCheck[4].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 2048);
+				}
+				if (rbepCheck[5].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 4096);
+				}
+				if (rbepCheck[6].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 8192);
+				}
+				if (rbepCheck[7].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 8);
+				}
+			}
+			short retVal = default;
+			if (rbepEntry.Checked)
+			{
+				SetReceiveBinaryEventProc.Enabled = false;
+				BinaryEventCallBack = new BinaryEventDelegate(BinaryEvent);
+				retVal = Convert.ToInt16(crwSetReceiveBinaryEventProc(Convert.ToInt16(Math.Round(Conversion.Val(rbepPortNo.Text))), (int) Math.Round(Conversion.Val(rbepTimeOut.Text)), BinaryEventCallBack, 0, lngMask));
+				SetReceiveBinaryEventProc.Enabled = true;
+			}
+			else if (rbepCancel.Checked)
+			{
+				SetReceiveBinaryEventProc.Enabled = false;
+				retVal = Convert.ToInt16(crwSetReceiveBinaryEventProc(Convert.ToInt16(Math.Round(Conversion.Val(rbepPortNo.Text))), (int) Math.Round(Conversion.Val(rbepTimeOut.Text)), null, 0, lngMask));
+				SetReceiveBinaryEventProc.Enabled = true;
+			}
+			string resText = SetReceiveBinaryEventProc.Text;
+			DisplayResult(retVal, ref resText);
+			SetReceiveBinaryEventProc.Text = resText;
+		}
+		
+		private void SetCommEventProc_Click(object eventSender, System.EventArgs eventArgs)
+		{
+			RetMsgInitialize();
+			int lngMask;
+			if (cepCheckAll.CheckState == System.Windows.Forms.CheckState.Checked)
+			{
+				lngMask = -1;
+			}
+			else
+			{
+				lngMask = 0;
+				if (cepCheck[0].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 1);
+				}
+				if (cepCheck[1].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 4);
+				}
+				if (cepCheck[2].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 256);
+				}
+				if (cepCheck[3].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 512);
+				}
+				if (cepCheck[4].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 1024);
+				}
+				if (cepCheck[5].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 4096);
+				}
+				if (cepCheck[6].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 8192);
+				}
+				if (cepCheck[7].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 16384);
+				}
+				if (cepCheck[8].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 32768);
+				}
+				if (cepCheck[9].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					lngMask = checked(lngMask + 65536);
+				}
+			}
+			short retVal = default;
+			if (cepEntry.Checked)
+			{
+				CommEventCallBack = new CommEventDelegate(CommEvent);
+				SetCommEventProc.Enabled = false;
+				retVal = crwSetCommEventProc(Convert.ToInt16(Math.Round(Conversion.Val(cepPortNo.Text))), CommEventCallBack, 0, lngMask);
+				SetCommEventProc.Enabled = true;
+			}
+			else if (cepCancel.Checked)
+			{
+				SetCommEventProc.Enabled = false;
+				retVal = crwSetCommEventProc(Convert.ToInt16(Math.Round(Conversion.Val(cepPortNo.Text))), null, 0, lngMask);
+				SetCommEventProc.Enabled = true;
+			}
+			string resText = SetCommEventProc.Text;
+			DisplayResult(retVal, ref resText);
+			SetCommEventProc.Text = resText;
+		}
+		
+		private void Form1_Load(object eventSender, System.EventArgs eventArgs)
+		{
+			FileVersionInfo dllInfo;
+			string appVersion = string.Empty;
+			string comVersion = string.Empty;
+			string intINIF = string.Empty;
+			
+			LoadFlag = true;
+			
+			dllInfo = FileVersionInfo.GetVersionInfo(@".\PCardRW32.dll");
+			
+			INIFName = System.Windows.Forms.Application.StartupPath + "\\" + "PCardRW32.ini";
+			appVersion = System.Windows.Forms.Application.ProductVersion;
+			
+			comVersion = comVersion + dllInfo.FileVersion;
+
+			DLLMajor = DLLMajor + Conversions.ToString(dllInfo.ProductMajorPart);
+			
+			this.Text = @"PCardRW32.Dll 関数Test Program VB2005 Ver:"+ appVersion + @" [ DLL Ver:"+ comVersion + @" ]";
+			
+			if (Operators.CompareString(ReadINI("Application", "Name", INIFName), "PCardRW32DLL INI File", false) != 0)
+			{
+				CreateINI();
+			}
+			
+			intINIF = ReadINI("Log", "Logging", INIFName);
+			
+			if ((Operators.CompareString(DLLMajor, "2", false) == 0 & Operators.CompareString(intINIF, "0", false) == 0) | (Operators.CompareString(DLLMajor, "1", false) == 0 & Operators.CompareString(intINIF, "1", false) == 0))
+			{
+				ChkGetLOG.Checked = true;
+			}
+			else if ((Operators.CompareString(@DLLMajor, "2", false) == 0 & Operators.CompareString(intINIF, "-1", false) == 0) | (Operators.CompareString(@DLLMajor, "1", false) == 0 & Operators.CompareString(intINIF, "0", false) == 0))
+			{
+				ChkGetLOG.Checked = false;
+			}
+			
+			opPortNo.SelectedIndex = 0;
+			opBaudRate.SelectedIndex = 3;
+			opDataBit.SelectedIndex = 1;
+			opParity.SelectedIndex = 1;
+			
+			sdData.Text = "\x04\x05";
+			
+			SendFlag = 0;
+			
+			repCheckAll.CheckState = System.Windows.Forms.CheckState.Unchecked;
+			rbepCheckALL.CheckState = System.Windows.Forms.CheckState.Unchecked;
+			cepCheckAll.CheckState = System.Windows.Forms.CheckState.Unchecked;
+			
+			rdbcchfResReserveF.BackColor = ColorTranslator.FromOle(-2147483643);
+			rdbcchfResRespF.BackColor = ColorTranslator.FromOle(-2147483643);
+			rdbcchfResStatF.BackColor = ColorTranslator.FromOle(-2147483643);
+			
+			rdbcchfResReserveS.BackColor = ColorTranslator.FromOle(-2147483643);
+			rdbcchfResRespS.BackColor = ColorTranslator.FromOle(-2147483643);
+			rdbcchfResStatS.BackColor = ColorTranslator.FromOle(-2147483643);
+			
+			rdbcchfResData.BackColor = ColorTranslator.FromOle(0xE0E0E0);
+			rdbcchfResDataLen.BackColor = ColorTranslator.FromOle(0xE0E0E0);
+			
+			cpPortNo.SelectedIndex = 0;
+			scrPortNo.SelectedIndex = 0;
+			scPortNo.SelectedIndex = 0;
+			rrPortNo.SelectedIndex = 0;
+			sdPortNo.SelectedIndex = 0;
+			rdPortNo.SelectedIndex = 0;
+			sbcPortNo.SelectedIndex = 0;
+			sbdPortNo.SelectedIndex = 0;
+			rbrPortNo.SelectedIndex = 0;
+			sbdqPortNo.SelectedIndex = 0;
+			rbdPortNo.SelectedIndex = 0;
+			repPortNo.SelectedIndex = 0;
+			rbepPortNo.SelectedIndex = 0;
+			cepPortNo.SelectedIndex = 0;
+			sdrrPortNo.SelectedIndex = 0;
+			sdbccPortNo.SelectedIndex = 0;
+			rdbccPortNo.SelectedIndex = 0;
+			rdbcchfPortNo.SelectedIndex = 0;
+			crxbcPortNo.SelectedIndex = 0;
+			
+			LoadFlag = false;
+		}
+		
+		private void Form1_FormClosing(System.Object sender, System.Windows.Forms.FormClosingEventArgs e)
+		{
+			crwClosePort(Convert.ToInt16(Math.Round(Conversion.Val(cpPortNo.Text))));
+		}
+		
+		private void cepCheck_CheckStateChanged(System.Object eventSender, System.EventArgs eventArgs)
+		{
+			short Index = cepCheck.GetIndex((CheckBox) eventSender);
+			
+			if (cepCheck[0].CheckState == System.Windows.Forms.CheckState.Checked)
+			{
+				FrmEVT_RXCHAR_Return.Enabled = true;
+				
+				int ForEndVar4 = 5;
+				for (short intI = 0; intI <= ForEndVar4; intI++)
+				{
+					OpEVT_RXCHAR_Return[intI].Enabled = true;
+				}
+			}
+			else
+			{
+				FrmEVT_RXCHAR_Return.Enabled = false;
+				
+				int ForEndVar5 = 5;
+				for (short intI = 0; intI <= ForEndVar5; intI++)
+				{
+					OpEVT_RXCHAR_Return[intI].Enabled = false;
+				}
+			}
+		}
+
+		private void cepCheckAll_CheckStateChanged(System.Object eventSender, System.EventArgs eventArgs)
+		{
+			if (cepCheckAll.CheckState == System.Windows.Forms.CheckState.Checked)
+			{
+				int ForEndVar6 = 9;
+				for (short i = 0; i <= ForEndVar6; i++)
+				{
+					cepCheck[i].Enabled = false;
+				}
+
+				FrmEVT_RXCHAR_Return.Enabled = true;
+				int ForEndVar7 = 5;
+				for (short i = 0; i <= ForEndVar7; i++)
+				{
+					OpEVT_RXCHAR_Return[i].Enabled = true;
+				}
+			}
+			else
+			{
+				int ForEndVar8 = 9;
+				for (short i = 0; i <= ForEndVar8; i++)
+				{
+					cepCheck[i].Enabled = true;
+				}
+				if (cepCheck[0].CheckState == System.Windows.Forms.CheckState.Checked)
+				{
+					FrmEVT_RXCHAR_Return.Enabled = true;
+					
+					int ForEndVar10 = 5;
+					for (short i = 0; i <= ForEndVar10; i++)
+					{
+						OpEVT_RXCHAR_Return[i].Enabled = true;
+					}
+				}
+				else
+				{
+					FrmEVT_RXCHAR_Return.Enabled = false;
+					
+					int ForEndVar11 = 5;
+					for (short i = 0; i <= ForEndVar11; i++)
+					{
+						OpEVT_RXCHAR_Return[i].Enabled = false;
+					}
+				}
+			}
+		}
+		
+		private void ChkSendDataBCC_CheckStateChanged(object eventSender, System.EventArgs eventArgs)
+		{
+			if (ChkSendDataBCC.CheckState == CheckState.Checked)
+			{
+				rdbcchfiACKJudge.Text = Conversions.ToString(0);
+			}
+			else if (ChkSendDataBCC.CheckState == CheckState.Unchecked)
+			{
+				rdbcchfiACKJudge.Text = Conversions.ToString(1);
+			}
+		}
+		
+		private void OpSendDataBCC_CheckedChanged(object eventSender, System.EventArgs eventArgs)
+		{
+			if (Conversions.ToBoolean(NewLateBinding.LateGet(eventSender, null, "Checked", new object[]{}, null, null, null)))
+			{
+				short Index = OpSendDataBCC.GetIndex((RadioButton) eventSender);
+				
+				if (OpSendDataBCC[1].Checked)
+				{
+					sdbccACKCount.Text = Conversions.ToString(1);
+				}
+				else if (OpSendDataBCC[2].Checked)
+				{
+					sdbccACKCount.Text = Conversions.ToString(0);
+				}
+				else if (OpSendDataBCC[3].Checked)
+				{
+					Interaction.MsgBox("事前にコールバック関数のレスポンス関数を指定してください", MsgBoxStyle.OkOnly, "コールバック関数設定警告");
+					SSTab1.SelectedIndex = 4;
+					OpEVT_RXCHAR_Return[4].Checked = true;
+					OpEVT_RXCHAR_Return[4].Focus();
+				}
+			}
+		}
+		
+		private void rbepCheckALL_CheckStateChanged(System.Object eventSender, System.EventArgs eventArgs)
+		{
+			if (rbepCheckALL.CheckState == System.Windows.Forms.CheckState.Checked)
+			{
+				
+				int ForEndVar12 = 7;
+				for (short i = 0; i <= ForEndVar12; i++)
+				{
+					rbepCheck[i].Enabled = false;
+				}
+			}
+			else
+			{
+				
+				int ForEndVar13 = 7;
+				for (short i = 0; i <= ForEndVar13; i++)
+				{
+					rbepCheck[i].Enabled = true;
+				}
+			}
+		}
+		
+		private void repCheckAll_CheckStateChanged(System.Object eventSender, System.EventArgs eventArgs)
+		{
+			if (repCheckAll.CheckState == System.Windows.Forms.CheckState.Checked)
+			{
+				
+				int ForEndVar14 = 9;
+				for (short i = 0; i <= ForEndVar14; i++)
+				{
+					repCheck[i].Enabled = false;
+				}
+			}
+			else
+			{
+				
+				int ForEndVar15 = 9;
+				for (short i = 0; i <= ForEndVar15; i++)
+				{
+					repCheck[i].Enabled = true;
+				}
+			}
+		}
+		
+		private void sbdqSendData_TextChanged(object eventSender, System.EventArgs eventArgs)
+		{
+			sbdqSendDataLen.Text = Conversions.ToString(Strings.Len(sbdqSendData.Text) / 2.0d);
+			ToolTip1.SetToolTip(sbdqSendData, sbdqSendData.Text);
+			if (Operators.CompareString(Strings.Left(sbdqSendData.Text, 2), "16", false) == 0)
+			{
+				CheckUHF.CheckState = CheckState.Checked;
+			}
+			else
+			{
+				CheckUHF.CheckState = CheckState.Unchecked;
+			}
+		}
+	}
+}
