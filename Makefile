@@ -1,0 +1,22 @@
+# Builds the stand-ins and the three programs; `make test` also runs every test under Xvfb.
+STUBS := stubs/bin
+RUNNER := $(HOME)/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+TESTS := 001_CSsample/tests/bin/Debug/net48/CSsample.Tests.dll \
+	002_PCRW32VB2008VBsample/tests/bin/Debug/net48/PCRW32VB2008VBsample.Tests.dll \
+	003_PCRW32VB2005/tests/bin/Debug/net48/App.Tests.dll
+
+.PHONY: all test
+all: $(STUBS)/libPCardRW32.so $(STUBS)/libWin32.so
+	dotnet build stubs/PCardRW32/PCardRW32.csproj -nologo -v q
+	dotnet build PCRW32.slnx -nologo -v q
+
+$(STUBS)/libPCardRW32.so: stubs/PCardRW32/PCardRW32.c
+	mkdir -p $(STUBS) && gcc -shared -fPIC -O2 -Wall -o $@ $< -lpthread
+
+$(STUBS)/libWin32.so: stubs/Win32/Win32.c
+	mkdir -p $(STUBS) && gcc -shared -fPIC -O2 -Wall -o $@ $<
+
+test: all
+	MONO_IOMAP=all xvfb-run -a mono $(RUNNER) $(TESTS) -noshadow -noappdomain -parallel none -xml test-results.xml; \
+	rc=$$?; grep -o '<assembly [^>]*' test-results.xml | grep -o ' \(passed\|failed\)="[0-9]*"' | \
+	awk -F'"' '/passed/ {p += $$2} /failed/ {f += $$2} END {print p " passed, " f " failed"}'; exit $$rc
