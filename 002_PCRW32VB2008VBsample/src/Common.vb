@@ -85,7 +85,7 @@ Public Class CrwReceiveDataBCCFunction
 	End Sub
 
 	<DllImport("PCardRW32.dll")> _
-	Private Shared Function crwReceiveDataBCC(ByVal iPortNo As Short, ByVal iACKResponse As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, ByVal bpResDATA As IntPtr, ByVal piDataLength As Short) As Short
+	Private Shared Function crwReceiveDataBCC(ByVal iPortNo As Short, ByVal iACKResponse As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, ByRef bpResDATA As IntPtr, ByRef piDataLength As Short) As Short
 	End Function
 End Class
 
@@ -130,8 +130,8 @@ Public Class CrwReceiveDataBCCHFFunction
 		_ret = crwReceiveDataBCC(_iPortNo, _iACKJudge, _lTimeOut, _iDSRCheck, _bpResReserveF, _bpResRespF, _bpResStatF, _bpResReserveS, _bpResRespS, _bpResStatS, _bpResDATA, _piDataLength)
 	End Sub
 
-	<DllImport("PCardRW32.dll")> _
-	Private Shared Function crwReceiveDataBCC(ByVal iPortNo As Short, ByVal iACKJudge As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, ByVal bpResReserveF As IntPtr, ByVal bpResRespF As IntPtr, ByVal bpResStatF As IntPtr, ByVal bpResReserveS As IntPtr, ByVal bpResRespS As IntPtr, ByVal bpResStatS As IntPtr, ByVal bpResDATA As IntPtr, ByVal piDataLength As Short) As Short
+	<DllImport("PCardRW32.dll", EntryPoint:="crwReceiveDataBCCHF")> _
+	Private Shared Function crwReceiveDataBCC(ByVal iPortNo As Short, ByVal iACKJudge As Short, ByVal lTimeOut As Integer, ByVal iDSRCheck As Short, ByRef bpResReserveF As IntPtr, ByRef bpResRespF As IntPtr, ByRef bpResStatF As IntPtr, ByRef bpResReserveS As IntPtr, ByRef bpResRespS As IntPtr, ByRef bpResStatS As IntPtr, ByRef bpResDATA As IntPtr, ByRef piDataLength As Short) As Short
 	End Function
 End Class
 

@@ -62,10 +62,6 @@ Partial Friend Class Form1
             RetVal.Text = "FALSE"
         End If
 
-        System.Runtime.InteropServices.Marshal.FreeBSTR(bpDriverDescBSTR)
-        System.Runtime.InteropServices.Marshal.FreeBSTR(bpProviderNameBSTR)
-        System.Runtime.InteropServices.Marshal.FreeBSTR(bpDriverDateBSTR)
-        System.Runtime.InteropServices.Marshal.FreeBSTR(bpDriverVersionBSTR)
     End Sub
 
     ''' <summary>

@@ -212,7 +212,7 @@ Partial Friend Class Form1
 
         iPortNo = Val(sdrrPortNo.Text)
         iRetryCount = Val(sdrrRetryCount.Text)
-        iTimeOut = Integer.Parse(sdbccTimeOut.Text)
+        iTimeOut = Integer.Parse(sdrrTimeOut.Text)
         iDSRCheck = Val(sdrrDSRCheck.Text)
 
         bpSendDATA = (sdrrSendData.Text)

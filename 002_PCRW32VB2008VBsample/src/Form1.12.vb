@@ -41,11 +41,11 @@ Partial Friend Class Form1
 		If sbcSendData.Text <> "" Then
 			' totalPack is a Short, so the hex text can be at most 65534 characters (32767 pairs).
 			totalPack = Len(sbcSendData.Text) / 2
-			' The send array is 1-based: element 0 stays zero and the hex pairs go into 1 to
-			' totalPack. For example, "0A1B" gives totalPack 2, three elements, bytes(1) = &H0A
-			' and bytes(2) = &H1B.
+			' The hex pairs go into 0 to totalPack - 1 and the last element stays zero, as the driver
+			' gets element 0. For example, "0A1B" gives totalPack 2, three elements, bytes(0) = &H0A
+			' and bytes(1) = &H1B.
 			ReDim sbcSendBytes(totalPack)
-			cnt = 1
+			cnt = 0
 			For bcd1 = 1 To Len(sbcSendData.Text) Step 2
 				SendData = Mid(sbcSendData.Text, bcd1, 2) 
 				SendData = "&H" & SendData
@@ -78,9 +78,6 @@ Partial Friend Class Form1
 		Catch ex As Exception
 			BaseLib.ExceptionCatch(ex)
 			
-		Finally
-			' The buffer is freed here whether CallCrwFunction returns normally or throws.
-			System.Runtime.InteropServices.Marshal.FreeHGlobal(pDataSend)
 		End Try
 		
 		SendBinaryCommandRR.Enabled = True
@@ -101,6 +98,7 @@ Partial Friend Class Form1
 		' and the loop is skipped.
 		ReDim strReceiveData(piDataLengthReceived - 1)
 		Marshal.Copy(lpReceiveData0, strReceiveData, 0, piDataLengthReceived)
+		Marshal.FreeHGlobal(lpReceiveData0)
 		
 		For bcd2 = 0 To piDataLengthReceived - 1
 			' Each byte is padded to two hex digits. For example, 10 becomes "0A" and 255 becomes
@@ -148,7 +146,7 @@ Partial Friend Class Form1
 		If sbdSendData.Text <> "" Then
 			totalPack = Len(sbdSendData.Text) / 2
 			ReDim sbdSendBytes(totalPack)
-			cnt = 1
+			cnt = 0
 			For bcd1 = 1 To Len(sbdSendData.Text) Step 2
 				SendData = Mid(sbdSendData.Text, bcd1, 2) 
 				SendData = "&H" & SendData
@@ -253,8 +251,6 @@ Partial Friend Class Form1
 			CallCrwFunction(New CrwReceiveBinaryReportFunction(CShort(Val(rbrPortNo.Text)), CInt(Val(rbrTimeOut.Text)), CShort(Val(rbrRetryCount.Text)), CShort(Val(rbrDSRCheck.Text)), CShort(Val(rbrCTSCheck.Text)), pDataRcv, CShort(Val(rbrResDataLen.Text)), iDataLength, AddressOf crwReceiveBinaryReportResultInvoker))
 		Catch ex As Exception
 			BaseLib.ExceptionCatch(ex)
-		Finally
-			System.Runtime.InteropServices.Marshal.FreeHGlobal(pDataRcv)
 		End Try
 		
 		ReceiveBinaryReport.Enabled = True
@@ -279,6 +275,7 @@ Partial Friend Class Form1
 		
 		ReDim rbrReceiveData(piDataLength - 1)
 		Marshal.Copy(lpData, rbrReceiveData, 0, piDataLength)
+		Marshal.FreeHGlobal(lpData)
 		
 		For bcd1 = 0 To piDataLength - 1
 			recdata = recdata & Microsoft.VisualBasic.Right("0" & Hex(rbrReceiveData(bcd1)), 2)
@@ -328,7 +325,7 @@ Partial Friend Class Form1
 		If sbdqSendData.Text <> "" Then
 			totalPack = Len(sbdqSendData.Text) / 2
 			ReDim sbdqSendBytes(totalPack)
-			cnt = 1
+			cnt = 0
 			For bcd1 = 1 To Len(sbdqSendData.Text) Step 2
 				SendData = Mid(sbdqSendData.Text, bcd1, 2) 
 				' Unlike Val on the other pages, CByte raises an error for a pair that is not hex,
@@ -408,16 +405,14 @@ Partial Friend Class Form1
 		
 		Try
 			
-			' This gives 4096 unmanaged bytes for the received data. They are freed in Finally
-			' whether the call succeeds or throws.
+			' This gives 4096 unmanaged bytes for the received data. crwReceiveBinaryDataResult
+			' frees them once it has copied the data.
 			pDataRcv = Marshal.AllocHGlobal(4096)
 			CallCrwFunction(New CrwReceiveBinaryDataFunction(CShort(Val(rbdPortNo.Text)), CInt(Val(rbdTimeOut.Text)), CShort(Val(rbdDSRCheck.Text)), pDataRcv, CShort(Val(rbdResDataLen.Text)), iDataLength, AddressOf crwReceiveBinaryDataResultInvoker))
 			
 		Catch ex As Exception
 			BaseLib.ExceptionCatch(ex)
 			
-		Finally
-			System.Runtime.InteropServices.Marshal.FreeHGlobal(pDataRcv)
 		End Try
 		
 		ReceiveBinaryData.Enabled = True
@@ -444,6 +439,7 @@ Partial Friend Class Form1
 		' above.
 		ReDim rbdReceiveData(piDataLength - 1)
 		Marshal.Copy(lpData, rbdReceiveData, 0, piDataLength)
+		Marshal.FreeHGlobal(lpData)
 		
 		For bcd1 = 0 To piDataLength - 1
 			recdata = recdata & Microsoft.VisualBasic.Right("0" & Hex(rbdReceiveData(bcd1)), 2)

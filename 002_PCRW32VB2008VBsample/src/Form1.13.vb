@@ -43,10 +43,10 @@ Partial Friend Class Form1
             '「SetResponseEventProc」ボタンの使用禁止
             SetResponseEventProc.Enabled = False
             '非同期処理用：デリゲートの設定
-            myCallBack = AddressOf ResponseEvent
+            myCallBack = AddressOf crwResponseEventProc
             ' The delegates are kept in form-level fields rather than locals, so they stay
             ' referenced after this handler returns, for as long as the registration may be used.
-            ResponseEventCallBack = AddressOf ResponseEvent
+            ResponseEventCallBack = AddressOf crwResponseEventProc
             ' DLL呼び出し
             CallCrwFunction(New CrwSetResponseEventProcFunction( _
               Val(repPortNo.Text), _
@@ -150,7 +150,7 @@ Partial Friend Class Form1
             '「SetReceiveBinaryEventProc」ボタンの使用禁止
             SetReceiveBinaryEventProc.Enabled = False
             '非同期処理用：デリゲートの設定
-            BinaryEventCallBack = AddressOf BinaryEvent
+            BinaryEventCallBack = AddressOf crwReceiveBinaryEventProc
             ' Held in a field for the same reason as the response callback, so the delegate
             ' outlives this handler.
             myCallBack2 = AddressOf crwReceiveBinaryEventProc
