@@ -99,7 +99,7 @@ namespace PCRW32_VB2005
 				{
 					cnt = Convert.ToInt16(Math.Round(Strings.Len(sbdqSendData.Text) / 2.0d));
 					comSendData = new byte[cnt + 1];
-					short dataCnt = 1;
+					short dataCnt = 0;
 					if (ObjectFlowControl.ForLoopControl.ForLoopInitObj(charPos, 1, Strings.Len(sbdqSendData.Text), 2, ref loopState, ref charPos))
 					{
 						do
