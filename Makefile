@@ -17,6 +17,9 @@ $(STUBS)/libWin32.so: stubs/Win32/Win32.c
 	mkdir -p $(STUBS) && gcc -shared -fPIC -O2 -Wall -o $@ $<
 
 test: all
-	MONO_IOMAP=all xvfb-run -a mono $(RUNNER) $(TESTS) -noshadow -noappdomain -parallel none -xml test-results.xml; \
-	rc=$$?; grep -o '<assembly [^>]*' test-results.xml | grep -o ' \(passed\|failed\)="[0-9]*"' | \
-	awk -F'"' '/passed/ {p += $$2} /failed/ {f += $$2} END {print p " passed, " f " failed"}'; exit $$rc
+	@rc=0; for t in $(TESTS); do rm -f $$t.xml; \
+		MONO_IOMAP=all xvfb-run -a mono $(RUNNER) $$t -noshadow -noappdomain -parallel none -xml $$t.xml || rc=1; \
+	done; \
+	cat $(addsuffix .xml,$(TESTS)) 2>/dev/null | grep -o '<assembly [^>]*' | grep -o ' \(passed\|failed\)="[0-9]*"' | \
+		awk -F'"' '/passed/ {p += $$2} /failed/ {f += $$2} END {print p + 0 " passed, " f + 0 " failed"}'; \
+	exit $$rc

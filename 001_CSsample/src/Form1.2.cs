@@ -134,7 +134,7 @@ namespace CS_sample
 		{
 			RefreshMsg();
 
-			short lPortNo = Int16.Parse( rdbcchfPortNo.Text );
+			short lPortNo = Int16.Parse( crxbcPortNo.Text );
 
 			CallCrwFunction( new CrwComRXBufferClearFunction(
 				lPortNo,
@@ -671,7 +671,7 @@ namespace CS_sample
 
 			// The delegate is stored in a field so it stays alive while native code holds the
 			// callback. A local delegate could be garbage-collected while still registered.
-			myCallBack = new CallBack(this.crwResponseEventProc);
+			myCallBack = new CallBack(crwResponseEventProc);
 			if (repEntry.Checked == true)
 			{
 				CallCrwFunction( new CrwSetResponseEventProcFunction(
@@ -899,7 +899,7 @@ namespace CS_sample
 
 			// This reuses the myCallBack field, so setting it here replaces the delegate kept
 			// alive for the response callback.
-			myCallBack = new CallBack(this.crwReceiveDataBCCEventProc);
+			myCallBack = new CallBack(crwReceiveDataBCCEventProc);
 			if (bccEntry.Checked == true)
 			{
 				CallCrwFunction( new CrwSetReceiveDataBCCEventProcFunction(

@@ -22,6 +22,21 @@ namespace CS_sample
 
 		public static byte[] CommEventFlag = new byte[256];
 
+		// CallCrwFunction hands calls to these threads when a Worker option is chosen.
+		private Worker myWorker1;
+		private Worker myWorker2;
+		private Worker myWorker3;
+
+		// The driver keeps only a pointer to a registered callback; these fields keep the delegates
+		// alive while they are registered.
+		private CallBack myCallBack;
+		private CallBack2 myCallBack2;
+		private CallBack3 myCallBack3;
+
+		private const uint EVT_CRW_RLSD = 0x4000;
+		private const uint EVT_CRW_BREAK = 0x8000;
+		private const uint EVT_CRW_RING = 0x10000;
+
 		/// <summary>
 		/// Receive-event callback. The checked OpEVT_RXCHAR_Return option decides whether it shows
 		/// the event values or runs one of the receive handlers and switches to that handler's tab.
@@ -747,9 +762,9 @@ namespace CS_sample
 
 		private void OpSendDataBCC4_CheckedChanged(object sender, System.EventArgs e)
 		{
-			// Sending with OpSendDataBCC3 needs a BCC receive callback option chosen first.
+			// Sending with OpSendDataBCC4 needs a BCC receive callback option chosen first.
 			// Without one, the user is sent to tabPage5 and nothing is cleared.
-			if (OpEVT_RXCHAR_Return4.Checked == false && OpEVT_RXCHAR_Return5.Checked == false && OpSendDataBCC3.Checked == true)
+			if (OpEVT_RXCHAR_Return4.Checked == false && OpEVT_RXCHAR_Return5.Checked == false && OpSendDataBCC4.Checked == true)
 			{
 				MessageBox.Show("事前にコールバック関数を指定して下さい。","コールバック関数設定警告");
 				SSTab1.SelectedTab = this.tabPage5;
@@ -1002,7 +1017,7 @@ namespace CS_sample
 					// portno runs from 1 to 255, and portflag uses portno - 1 as its index.
 					if ( portflag[portno - 1] == true )
 					{
-						this.crwClosePort ( portno );
+						crwClosePort ( portno );
 					}
 					portno++;
 				}
@@ -1051,6 +1066,34 @@ namespace CS_sample
 		private delegate void CrwPIDataSendResultHandler(short ret, ref IntPtr bpCOMSTS, ref IntPtr bpERRSEN);
 		private delegate void CrwReceiveBinaryDataResultHandler(short ret, byte[] lpData, ref short piDataLength);
 		private delegate void CrwReceiveBinaryReportResultHandler(short ret, byte[] lpData, ref short piDataLength);
+		private delegate void CrwReceiveDataBCCHFResultHandler(short ret, short iACKJudge, ref IntPtr bpResReserveF, IntPtr bpResRespF, IntPtr bpResStatF, IntPtr bpResReserveS, IntPtr bpResRespS, IntPtr bpResStatS, IntPtr bpResDATA, ref short piDataLength);
+		private delegate void CrwReceiveDataBCCResultHandler(short ret, ref IntPtr bpResDATA, ref short piDataLength);
+		private delegate void CrwReceiveDataResultHandler(short ret, ref IntPtr bpResDATA, ref short iDataLength);
+		private delegate void CrwReceiveResponseResultHandler(short ret, ref IntPtr bpCOMSTS, ref IntPtr bpERRSEN, ref IntPtr bpResDATA);
+		private delegate void CrwSendBinaryCommandRRResultHandler(short ret, byte[] lpReceiveData, ref short piDataLengthReceived);
+		private delegate void CrwSendBinaryDataQRResultHandler(short ret, short iPortNo);
+		private delegate void CrwSendBinaryDataResultHandler(short ret, short iPortNo);
+		private delegate void CrwSendCommandRRResultHandler(short ret, ref IntPtr bpCOMSTS, ref IntPtr bpERRSEN, ref IntPtr bpResDATA);
+		private delegate void CrwSendCommandResultHandler(short ret);
+		private delegate void CrwSendDataBCCResultHandler(short ret, short iPortNo);
+		private delegate void CrwSendDataQRResultHandler(short ret);
+		private delegate void CrwSendDataRRResultHandler(short ret, ref IntPtr bpResDATA, ref short piDataLength);
+		private delegate void CrwSendDataWRResultHandler(short ret);
+		private delegate void CrwSetCommEventProcResultHandler(short ret, short iPortNo, CallBack3 pCommEventProc);
+		private delegate void CrwSetHandshakeResultHandler(short ret);
+		private delegate void CrwSetLineControlResultHandler(short ret);
+		private delegate void CrwSetReceiveBinaryEventProcResultHandler(short ret);
+		private delegate void CrwSetReceiveDataBCCEventProcResultHandler(short ret);
+		private delegate void CrwSetResponseEventProcResultHandler(short ret);
+
+		[DllImport("PCardRW32.dll", EntryPoint="crwClosePort")]
+		private static extern short crwClosePort(short iPortNo);
+		[DllImport("OleAut32.dll", EntryPoint="SysAllocStringByteLen", ExactSpelling=true, CharSet=CharSet.Ansi)]
+		private static extern IntPtr SysAllocStringByteLen(string sz, int len);
+		[DllImport("OleAut32.dll", EntryPoint="SysStringByteLen", ExactSpelling=true, CharSet=CharSet.Ansi)]
+		private static extern int SysStringByteLen(IntPtr bstr);
+		[DllImport("Kernel32.dll", EntryPoint="lstrlenA", ExactSpelling=true, CharSet=CharSet.Ansi)]
+		private static extern int lstrlenA(string sz);
 	
 	}
 

@@ -426,7 +426,7 @@ namespace CS_sample
 			IntPtr bpResDATA = ConvertStringToAnsiBSTR("");
 			short SelectedChecked = short.Parse(scrDSRCheck.Text);
 			string iCmdCode = scrCmdCode.Text;
-			string iCmdParam = scrCmdParam.SelectedText;
+			string iCmdParam = scrCmdParam.Text;
 			short PCarameterLen=(short)(scrCmdParam.TextLength);
 
 
@@ -473,7 +473,7 @@ namespace CS_sample
 			short PCarameterLen;
 
 			string iCmdCode = scCmdCode.Text;
-			string iCmdParam = scCmdParam.SelectedText;
+			string iCmdParam = scCmdParam.Text;
 			PCarameterLen=(short)(scCmdParam.TextLength);
 
 			CallCrwFunction(new CrwSendCommandFunction(iPortNo, iTimeOut, SelectedChecked, iCmdCode, iCmdParam, PCarameterLen, new CrwFunction.CrwFunctionResultHandler(crwSendCommandResultInvoker)));

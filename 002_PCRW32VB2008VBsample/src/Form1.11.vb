@@ -580,8 +580,7 @@ Partial Friend Class Form1
 
     Public Sub ComRXBufferClear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ComRXBufferClear.Click
         Dim iPortNo As Short
-        ' The port number is taken from the BCC-HF receive tab's port box.
-        iPortNo = Val(rdbcchfPortNo.Text)
+        iPortNo = Val(crxbcPortNo.Text)
         RetMsgInitialize()
 
         ComRXBufferClear.Enabled = False
