@@ -282,6 +282,7 @@ namespace CS_sample.Tests
 				On(() => F.sdData.Text = "AB");
 				Do(F.SendDataWR, "crwSendDataWR");
 				Thread.Sleep(50);
+				On(() => F.rdbcchfPortNo.SelectedIndex = 1);	// another tab's port box must not count
 				Assert.Equal("0", Do(F.ComRXBufferClear, "crwComRXBufferClear"));
 				Assert.Equal("0", Do(F.ReceiveData, "crwReceiveData"));
 				Assert.Equal("0", On(() => F.rdDataLen.Text));

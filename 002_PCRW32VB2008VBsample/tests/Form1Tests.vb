@@ -284,6 +284,7 @@ Public Class Form1Tests
 			F.sdData.Text = "XYZ"
 			F.sdDatalen.Text = "3"
 			Press(F.SendDataWR)
+			F.rdbcchfPortNo.SelectedIndex = 1 ' another tab's port box must not count
 			Press(F.ComRXBufferClear)
 			Result("0", "OK/ACK/RESPONSE")
 			Press(F.ReceiveData)
