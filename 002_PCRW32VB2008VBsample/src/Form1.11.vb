@@ -426,15 +426,15 @@ Partial Friend Class Form1
         Call RetMsgInitialize()
 
         ' Colours are reset before every receive so highlights from the previous reply do not
-        ' linger. &H80000005 is the system window-background colour; the data boxes use grey
+        ' linger. The fields take the system window-background colour; the data boxes use grey
         ' &HE0E0E0.
-        rdbcchfResReserveF.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-        rdbcchfResRespF.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-        rdbcchfResStatF.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+        rdbcchfResReserveF.BackColor = System.Drawing.SystemColors.Window
+        rdbcchfResRespF.BackColor = System.Drawing.SystemColors.Window
+        rdbcchfResStatF.BackColor = System.Drawing.SystemColors.Window
 
-        rdbcchfResReserveS.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-        rdbcchfResRespS.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-        rdbcchfResStatS.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+        rdbcchfResReserveS.BackColor = System.Drawing.SystemColors.Window
+        rdbcchfResRespS.BackColor = System.Drawing.SystemColors.Window
+        rdbcchfResStatS.BackColor = System.Drawing.SystemColors.Window
 
         rdbcchfResData.BackColor = System.Drawing.ColorTranslator.FromOle(&HE0E0E0)
         rdbcchfResDataLen.BackColor = System.Drawing.ColorTranslator.FromOle(&HE0E0E0)

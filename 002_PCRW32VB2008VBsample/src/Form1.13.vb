@@ -567,12 +567,12 @@ Partial Friend Class Form1
 
         cepCheckAll.CheckState = System.Windows.Forms.CheckState.Unchecked
 
-        rdbcchfResReserveF.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-        rdbcchfResRespF.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-        rdbcchfResStatF.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-        rdbcchfResReserveS.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-        rdbcchfResRespS.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
-        rdbcchfResStatS.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+        rdbcchfResReserveF.BackColor = System.Drawing.SystemColors.Window
+        rdbcchfResRespF.BackColor = System.Drawing.SystemColors.Window
+        rdbcchfResStatF.BackColor = System.Drawing.SystemColors.Window
+        rdbcchfResReserveS.BackColor = System.Drawing.SystemColors.Window
+        rdbcchfResRespS.BackColor = System.Drawing.SystemColors.Window
+        rdbcchfResStatS.BackColor = System.Drawing.SystemColors.Window
         rdbcchfResData.BackColor = System.Drawing.ColorTranslator.FromOle(14737632)
         rdbcchfResDataLen.BackColor = System.Drawing.ColorTranslator.FromOle(14737632)
 

@@ -275,6 +275,10 @@ Public Class Form1Tests
 			Assert.Equal("2", F.rdbcchfResDataLen.Text)
 			Assert.Equal(ColorTranslator.FromOle(&H80FF80), F.rdbcchfResRespF.BackColor)
 			Assert.Equal(ColorTranslator.FromOle(&H80FF80), F.rdbcchfResData.BackColor)
+			' A new receive resets the fields to the window colour.
+			F.rdbcchfTimeOut.Text = "100"
+			Press(F.ReceiveDataBCCHF, 300)
+			Assert.Equal(SystemColors.Window, F.rdbcchfResRespF.BackColor)
 		End Sub)
 	End Sub
 

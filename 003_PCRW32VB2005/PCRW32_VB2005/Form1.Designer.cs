@@ -509,13 +509,13 @@ namespace PCRW32_VB2005
 			rbepCheckALL.CheckState = System.Windows.Forms.CheckState.Unchecked;
 			cepCheckAll.CheckState = System.Windows.Forms.CheckState.Unchecked;
 			
-			rdbcchfResReserveF.BackColor = ColorTranslator.FromOle(-2147483643);
-			rdbcchfResRespF.BackColor = ColorTranslator.FromOle(-2147483643);
-			rdbcchfResStatF.BackColor = ColorTranslator.FromOle(-2147483643);
+			rdbcchfResReserveF.BackColor = SystemColors.Window;
+			rdbcchfResRespF.BackColor = SystemColors.Window;
+			rdbcchfResStatF.BackColor = SystemColors.Window;
 			
-			rdbcchfResReserveS.BackColor = ColorTranslator.FromOle(-2147483643);
-			rdbcchfResRespS.BackColor = ColorTranslator.FromOle(-2147483643);
-			rdbcchfResStatS.BackColor = ColorTranslator.FromOle(-2147483643);
+			rdbcchfResReserveS.BackColor = SystemColors.Window;
+			rdbcchfResRespS.BackColor = SystemColors.Window;
+			rdbcchfResStatS.BackColor = SystemColors.Window;
 			
 			rdbcchfResData.BackColor = ColorTranslator.FromOle(0xE0E0E0);
 			rdbcchfResDataLen.BackColor = ColorTranslator.FromOle(0xE0E0E0);
