@@ -149,10 +149,12 @@ namespace PCRW32_VB2005.Tests
 		public void SendBinaryDataQR_ThenRegistersRxcharEventsThatReceiveBinaryData()
 		{
 			Open();
+			form.TxtTimeSendBinaryDataQR.Text = "100";
 			SendQR("1602AC", 2);
-			Assert.Equal(4, form.SSTab1.SelectedIndex);
 			Assert.True(form.OpEVT_RXCHAR_Return[3].Checked);
-			Assert.StartsWith("crwSetCommEventProc = 0 ", form.RetVal.Text);
+			WaitFor(() => form.rbdResData.Text == "1602AC");
+			Assert.Equal("1602AC", form.rbdResData.Text);
+			Assert.Equal(3, form.SSTab1.SelectedIndex);
 			SendQR("1602AD");
 			WaitFor(() => form.rbdResData.Text.EndsWith("1602AD"));
 			Assert.EndsWith("1602AD", form.rbdResData.Text);

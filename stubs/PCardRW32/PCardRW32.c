@@ -1162,6 +1162,9 @@ int16_t crwSetCommEventProc(int16_t iPortNo, CommProc pCommEventProc, int32_t pP
 		p->cparam = pParam;
 		p->cmask = lEvent;
 		p->ev = 0;
+		settle(p);
+		if (p->rx.n)
+			post(p, 0x1);
 	}
 	pthread_mutex_unlock(&mx);
 	log_line(iPortNo, __func__, r, NULL, NULL);
