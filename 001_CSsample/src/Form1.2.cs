@@ -671,7 +671,7 @@ namespace CS_sample
 
 			// The delegate is stored in a field so it stays alive while native code holds the
 			// callback. A local delegate could be garbage-collected while still registered.
-			myCallBack = new CallBack(crwResponseEventProc);
+			myCallBack = myCallBack ?? new CallBack(crwResponseEventProc);
 			if (repEntry.Checked == true)
 			{
 				CallCrwFunction( new CrwSetResponseEventProcFunction(
@@ -782,7 +782,7 @@ namespace CS_sample
 				}
 			}
 
-			myCallBack2 = new CallBack2(this.crwReceiveBinaryEventProc);
+			myCallBack2 = myCallBack2 ?? new CallBack2(this.crwReceiveBinaryEventProc);
 			if (rbepEntry.Checked == true)
 			{
 				CallCrwFunction( new CrwSetReceiveBinaryEventProcFunction(
@@ -897,16 +897,14 @@ namespace CS_sample
 				}
 			}
 
-			// This reuses the myCallBack field, so setting it here replaces the delegate kept
-			// alive for the response callback.
-			myCallBack = new CallBack(crwReceiveDataBCCEventProc);
+			myCallBackBCC = myCallBackBCC ?? new CallBack(crwReceiveDataBCCEventProc);
 			if (bccEntry.Checked == true)
 			{
 				CallCrwFunction( new CrwSetReceiveDataBCCEventProcFunction(
 					lPortNo,
 					iACKRes,
 					lTimeOut,
-					myCallBack,
+					myCallBackBCC,
 					pParam,
 					lGCondition,
 					new CrwFunction.CrwFunctionResultHandler(crwSetReceiveDataBCCEventProcResultInvoker) ) );
@@ -1024,7 +1022,7 @@ namespace CS_sample
 
 			// The field keeps the comm-event delegate alive while it is registered with native
 			// code.
-			myCallBack3 = new CallBack3(this.crwCallBackCommEventProc); 
+			myCallBack3 = myCallBack3 ?? new CallBack3(this.crwCallBackCommEventProc); 
 			if (cepEntry.Checked == true)
 			{
 				CallCrwFunction( new CrwSetCommEventProcFunction(

@@ -30,6 +30,7 @@ namespace CS_sample
 		// The driver keeps only a pointer to a registered callback; these fields keep the delegates
 		// alive while they are registered.
 		private CallBack myCallBack;
+		private CallBack myCallBackBCC;
 		private CallBack2 myCallBack2;
 		private CallBack3 myCallBack3;
 
@@ -52,6 +53,11 @@ namespace CS_sample
 					" lEvent = " + lEvent.ToString() + " iDataLength = " + lBufferLength.ToString();
 				MessageBox.Show(stMsg , "CallBack結果");
 			}	
+			else if(this.InvokeRequired)
+			{
+				// The receives below touch the UI, so they are queued onto the UI thread.
+				this.BeginInvoke(new CallBack3(this.crwCallBackCommEventProc), iPortNo, lBufferLength, lEvent, pParam);
+			}
 			else if(this.OpEVT_RXCHAR_Return1.Checked)
 			{
 				// The receive handlers are called with null sender and args, so they must not rely

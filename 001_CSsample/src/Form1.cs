@@ -775,6 +775,7 @@ namespace CS_sample
 			else if (OpSendDataBCC3.Checked == true)
 			{
 				System.Threading.Thread.Sleep(iTimeSendDataBCC);
+				bccEntry.Checked = true;
 				SetReceiveDataBCCEventProc_Click(null, null);	//Set Response
 				SSTab1.SelectedTab = tabPage5;
 			}

@@ -256,6 +256,9 @@ namespace CS_sample.Tests
 				On(() => { F.sdbccSendData.Text = "HELLO"; F.OpSendDataBCC1.Checked = true; });
 				Assert.Equal("0", Do(F.SendDataBCC, "crwReceiveDataBCC"));
 				Assert.Equal(new[] { "HELLO", "5" }, On(() => new[] { F.rdbccResData.Text, F.rdbccResDataLen.Text }));
+				On(() => { F.bccCancel.Checked = true; F.OpSendDataBCC3.Checked = true; });
+				Assert.Equal("0", Do(F.SendDataBCC, "crwSetReceiveDataBCCEvent"));
+				Assert.Contains("lEvent = 1 bstrData = HELLO iDataLength = 5", Answer(DialogResult.OK));
 				On(() => F.OpSendDataBCC0.Checked = true);
 			});
 		}
@@ -422,6 +425,29 @@ namespace CS_sample.Tests
 				Assert.Equal(0, Form1.CommEventFlag[0]);
 				On(() => F.cepEntry.Checked = true);
 			});
+		}
+
+		// The delegate registered for port 1 must stay alive when port 2 registers, across a collection.
+		[Fact]
+		public void Job31_CommEventsOnTwoPortsOutliveACollection()
+		{
+			WithPort(1, () => WithPort(2, () =>
+			{
+				On(() => { F.OpEVT_RXCHAR_Return.Checked = true; F.cepEntry.Checked = true; F.cepPortNo.SelectedIndex = 0; });
+				Assert.Equal("0", Do(F.SetCommEventProc, "crwSetCommEventProc"));
+				On(() => F.cepPortNo.SelectedIndex = 1);
+				Assert.Equal("0", Do(F.SetCommEventProc, "crwSetCommEventProc"));
+				GC.Collect();
+				GC.WaitForPendingFinalizers();
+				On(() => { F.sdPortNo.SelectedIndex = 0; F.sdData.Text = "GC"; });
+				Do(F.SendDataWR, "crwSendDataWR");
+				Assert.Contains("iPortNo = 1 lEvent = 1 iDataLength = 2", Answer(DialogResult.OK));
+				On(() => F.cepCancel.Checked = true);
+				Do(F.SetCommEventProc, "crwSetCommEventProc");
+				On(() => F.cepPortNo.SelectedIndex = 0);
+				Do(F.SetCommEventProc, "crwSetCommEventProc");
+				On(() => F.cepEntry.Checked = true);
+			}));
 		}
 
 		[Fact]
