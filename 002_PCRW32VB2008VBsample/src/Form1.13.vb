@@ -43,10 +43,10 @@ Partial Friend Class Form1
             '「SetResponseEventProc」ボタンの使用禁止
             SetResponseEventProc.Enabled = False
             '非同期処理用：デリゲートの設定
-            myCallBack = AddressOf crwResponseEventProc
+            If myCallBack Is Nothing Then myCallBack = AddressOf crwResponseEventProc
             ' The delegates are kept in form-level fields rather than locals, so they stay
             ' referenced after this handler returns, for as long as the registration may be used.
-            ResponseEventCallBack = AddressOf crwResponseEventProc
+            If ResponseEventCallBack Is Nothing Then ResponseEventCallBack = AddressOf crwResponseEventProc
             ' DLL呼び出し
             CallCrwFunction(New CrwSetResponseEventProcFunction( _
               Val(repPortNo.Text), _
@@ -150,10 +150,10 @@ Partial Friend Class Form1
             '「SetReceiveBinaryEventProc」ボタンの使用禁止
             SetReceiveBinaryEventProc.Enabled = False
             '非同期処理用：デリゲートの設定
-            BinaryEventCallBack = AddressOf crwReceiveBinaryEventProc
+            If BinaryEventCallBack Is Nothing Then BinaryEventCallBack = AddressOf crwReceiveBinaryEventProc
             ' Held in a field for the same reason as the response callback, so the delegate
             ' outlives this handler.
-            myCallBack2 = AddressOf crwReceiveBinaryEventProc
+            If myCallBack2 Is Nothing Then myCallBack2 = AddressOf crwReceiveBinaryEventProc
             ' DLL呼び出し
             CallCrwFunction(New CrwSetReceiveBinaryEventProcFunction( _
               Val(rbepPortNo.Text), _
@@ -270,9 +270,9 @@ Partial Friend Class Form1
         ' If neither cepEntry nor cepCancel is checked, no library call is made.
         If cepEntry.Checked Then 'コールバック関数の登録要求の場合
             '非同期処理用：デリゲートの設定
-            CommEventCallBack = AddressOf CommEvent
+            If CommEventCallBack Is Nothing Then CommEventCallBack = AddressOf CommEvent
             ' Both fields point to CommEvent; the one passed to the library is myCallBack3.
-            myCallBack3 = AddressOf CommEvent
+            If myCallBack3 Is Nothing Then myCallBack3 = AddressOf CommEvent
             '「SetCommEventProc」ボタンの使用禁止
             SetCommEventProc.Enabled = False
             ' DLL呼び出し

@@ -140,6 +140,9 @@ Partial Friend Class Form1
 		If OpEVT_RXCHAR_Return(0).Checked Then
 			wkstrAll = "iPortNo = " & iPortNo.ToString & " lEvent = " & lEvent.ToString & " iDataLength = " & lBufferLength.ToString
 			MessageBox.Show(wkstrAll, "CallBack結果")
+		ElseIf InvokeRequired Then
+			' The receives below touch the controls, so they are queued onto the form's thread.
+			BeginInvoke(New CallBack3(AddressOf CommEvent), iPortNo, lBufferLength, lEvent, pParam)
 		ElseIf OpEVT_RXCHAR_Return(1).Checked Then
 			ReceiveData_Click(ReceiveData, New System.EventArgs())
 			SSTab1.SelectedIndex = 1

@@ -458,6 +458,37 @@ Public Class Form1Tests
 		End Sub)
 	End Sub
 
+	''' <summary>
+	''' The delegate registered for COM1 must stay alive when COM2 registers, across a collection.
+	''' </summary>
+	<Fact>
+	Public Sub SetCommEventProc_OnTwoPortsOutlivesACollection()
+		X.Ui(Sub()
+			Open(2)
+			F.cepCheckAll.Checked = False
+			For i As Short = 0 To 9
+				F.cepCheck(i).Checked = (i = 0)
+			Next
+			F.OpEVT_RXCHAR_Return(1).Checked = True
+			F.cepEntry.Checked = True
+			For port = 1 To 2
+				F.cepPortNo.SelectedIndex = port - 1
+				Press(F.SetCommEventProc)
+				Result("0", "OK/ACK/RESPONSE")
+			Next
+			GC.Collect()
+			GC.WaitForPendingFinalizers()
+			F.sdPortNo.SelectedIndex = 0
+			F.rdPortNo.SelectedIndex = 0
+			F.sdData.Text = "GC"
+			F.sdDatalen.Text = "2"
+			Press(F.SendDataWR, 300)
+			Assert.Equal("GC", F.rdResData.Text)
+			Assert.Equal(1, F.SSTab1.SelectedIndex)
+			F.OpEVT_RXCHAR_Return(0).Checked = True
+		End Sub)
+	End Sub
+
 	<Fact>
 	Public Sub InputHelpers_AllBoxesAndAckJudge()
 		X.Ui(Sub()
