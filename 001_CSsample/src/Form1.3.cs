@@ -984,17 +984,21 @@ namespace CS_sample
 
 				//データのログ設定箇所を探す
 				lookuptoken("Logging",textdata,ref index,true);
-				nexttoken(textdata,ref index);//パラメータの位置まで持っていく
-				
-				// Removes one character, or two when the next one is a digit, so both "0" and "-1"
-				// are replaced whole. Example: "Logging=-1" becomes "Logging=0".
-				indexcounter = 1;
-				if(double.TryParse( textdata[index+1].ToString(),NumberStyles.Any, NumberFormatInfo.InvariantInfo, out valu) == true)
+				// Without a Logging key the file is written back unchanged.
+				if(index >= 0)
 				{
-					indexcounter++;
+					nexttoken(textdata,ref index);//パラメータの位置まで持っていく
+					
+					// Removes one character, or two when the next one is a digit, so both "0" and "-1"
+					// are replaced whole. Example: "Logging=-1" becomes "Logging=0".
+					indexcounter = 1;
+					if(double.TryParse( textdata[index+1].ToString(),NumberStyles.Any, NumberFormatInfo.InvariantInfo, out valu) == true)
+					{
+						indexcounter++;
+					}
+					textdata = textdata.Remove(index,indexcounter);
+					textdata = textdata.Insert(index,log.ToString());
 				}
-				textdata = textdata.Remove(index,indexcounter);
-				textdata = textdata.Insert(index,log.ToString());
       
       
 				//  iniファイルを新規で書きこみ
@@ -1032,13 +1036,12 @@ namespace CS_sample
 
 		/// <summary>
 		/// With offsetflag set, index ends on the last character of the token. Example: if
-		/// "Logging" starts at 10, index becomes 16. If the token is not found, IndexOf gives -1
-		/// and the index is computed from that.
+		/// "Logging" starts at 10, index becomes 16. If the token is not found, index is -1.
 		/// </summary>
 		private void lookuptoken( string token, string data, ref int index, bool offsetflag)
 		{
 			index = data.IndexOf(token) ;
-			if(offsetflag == true)
+			if(offsetflag == true && index >= 0)
 			{
 				string text = token ;
 				index = index + (text.Length -1);

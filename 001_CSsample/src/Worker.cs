@@ -48,6 +48,8 @@ namespace CS_sample
 		{
 			_exitThreadEvent.Set () ;
 			_Thread.Join () ;
+			_crwFunctionEvent.Close () ;
+			_exitThreadEvent.Close () ;
 		}
 
 #endregion

@@ -160,6 +160,15 @@ namespace CS_sample.Tests
 			F.BeginInvoke((Action)(() => Click(F.getlogchack)));
 			Answer(DialogResult.No);
 			Until(() => Ini().Contains("Logging=-1") && !F.getlogchack.Checked, "Logging=-1");
+			// An INI without the Logging key is left as it is.
+			string full = Ini(), noKey = full.Replace("Logging=-1\r\n", "");
+			File.WriteAllText("PCardRW32.ini", noKey);
+			IAsyncResult click = F.BeginInvoke((Action)(() => Click(F.getlogchack)));
+			Answer(DialogResult.No);
+			F.EndInvoke(click);
+			On(() => F.getlogchack.Checked = false);
+			Assert.Equal(noKey, Ini());
+			File.WriteAllText("PCardRW32.ini", full);
 		}
 
 		[Fact]
