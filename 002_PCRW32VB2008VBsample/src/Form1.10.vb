@@ -126,7 +126,7 @@ Partial Friend Class Form1
 
         ' A failed open leaves the port lists, portflag and portcount unchanged.
         If ret = 0 Then
-            For i = 0 To cpPortNo.Items.Count
+            For i = 0 To cpPortNo.Items.Count - 1
                 ' The item text goes through Val and is compared with the port text as a number
                 ' under Option Strict Off, so item "3" matches port text "3". The first match
                 ' wins, and a list with no match keeps its selection.
@@ -135,109 +135,109 @@ Partial Friend Class Form1
                     Exit For
                 End If
             Next
-            For i = 0 To scrPortNo.Items.Count
+            For i = 0 To scrPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(scrPortNo, i)) = opPortNo.Text Then
                     scrPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To scPortNo.Items.Count
+            For i = 0 To scPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(scPortNo, i)) = opPortNo.Text Then
                     scPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To rrPortNo.Items.Count
+            For i = 0 To rrPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(rrPortNo, i)) = opPortNo.Text Then
                     rrPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To sdPortNo.Items.Count
+            For i = 0 To sdPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(sdPortNo, i)) = opPortNo.Text Then
                     sdPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To rdPortNo.Items.Count
+            For i = 0 To rdPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(rdPortNo, i)) = opPortNo.Text Then
                     rdPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To sbcPortNo.Items.Count
+            For i = 0 To sbcPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(sbcPortNo, i)) = opPortNo.Text Then
                     sbcPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To sbdPortNo.Items.Count
+            For i = 0 To sbdPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(sbdPortNo, i)) = opPortNo.Text Then
                     sbdPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To rbrPortNo.Items.Count
+            For i = 0 To rbrPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(rbrPortNo, i)) = opPortNo.Text Then
                     rbrPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To sbdqPortNo.Items.Count
+            For i = 0 To sbdqPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(sbdqPortNo, i)) = opPortNo.Text Then
                     sbdqPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To rbdPortNo.Items.Count
+            For i = 0 To rbdPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(rbdPortNo, i)) = opPortNo.Text Then
                     rbdPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To repPortNo.Items.Count
+            For i = 0 To repPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(repPortNo, i)) = opPortNo.Text Then
                     repPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To rbepPortNo.Items.Count
+            For i = 0 To rbepPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(rbepPortNo, i)) = opPortNo.Text Then
                     rbepPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To cepPortNo.Items.Count
+            For i = 0 To cepPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(cepPortNo, i)) = opPortNo.Text Then
                     cepPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To sdrrPortNo.Items.Count
+            For i = 0 To sdrrPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(sdrrPortNo, i)) = opPortNo.Text Then
                     sdrrPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To sdbccPortNo.Items.Count
+            For i = 0 To sdbccPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(sdbccPortNo, i)) = opPortNo.Text Then
                     sdbccPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To rdbccPortNo.Items.Count
+            For i = 0 To rdbccPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(rdbccPortNo, i)) = opPortNo.Text Then
                     rdbccPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To rdbcchfPortNo.Items.Count
+            For i = 0 To rdbcchfPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(rdbcchfPortNo, i)) = opPortNo.Text Then
                     rdbcchfPortNo.SelectedIndex = i
                     Exit For
                 End If
             Next
-            For i = 0 To crxbcPortNo.Items.Count
+            For i = 0 To crxbcPortNo.Items.Count - 1
                 If Val(Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemString(crxbcPortNo, i)) = opPortNo.Text Then
                     crxbcPortNo.SelectedIndex = i
                     Exit For
@@ -324,12 +324,6 @@ Partial Friend Class Form1
         Dim bpNothing As IntPtr
         Dim strResDATA As String
 
-        ' Three empty BSTRs are passed to the call. The result handler frees the three pointers it
-        ' receives.
-        bpNothing = ConvertStringToAnsiBSTR(String.Empty)
-        bpResDATA = ConvertStringToAnsiBSTR(String.Empty)
-        bpCOMSTS = ConvertStringToAnsiBSTR(String.Empty)
-
         ' The output fields are cleared first, so a failed call leaves them empty.
         SendFlag = 0
         scrCOMSTS.Text = ""
@@ -352,6 +346,12 @@ Partial Friend Class Form1
         strCT0 = scrCmdCode.Text
         strPRM0 = scrCmdParam.Text
         nParamLen = Val(scrParamLen.Text)
+
+        ' Three empty BSTRs are passed to the call. The result handler frees the three pointers it
+        ' receives.
+        bpNothing = ConvertStringToAnsiBSTR(String.Empty)
+        bpResDATA = ConvertStringToAnsiBSTR(String.Empty)
+        bpCOMSTS = ConvertStringToAnsiBSTR(String.Empty)
 
         SendCommandRR.Enabled = False ' ボタンコントロールを無効
         CallCrwFunction(New CrwSendCommandRRFunction(nPort, nDevinfo, lTimeouts, lBusyTimeout, nDSRCheck, strCT0, strPRM0, nParamLen, bpNothing, bpResDATA, bpCOMSTS, AddressOf crwSendCommandRRResultInvoker))
@@ -500,12 +500,6 @@ Partial Friend Class Form1
         Dim nRecDevinfo As Short
         Dim bpNothing As IntPtr
 
-        ' This follows the same pattern as SendCommandRR: three empty BSTRs go in, and
-        ' crwReceiveResponseResult frees the pointers it gets back.
-        bpNothing = ConvertStringToAnsiBSTR(String.Empty)
-        bpResDATA = ConvertStringToAnsiBSTR(String.Empty)
-        bpCOMSTS = ConvertStringToAnsiBSTR(String.Empty)
-
         SendFlag = 0
         rrCOMSTS.Text = ""
         rrERRSEN.Text = ""
@@ -517,6 +511,12 @@ Partial Friend Class Form1
         ' is triggered from crwSendCommandResult.
         lTimeouts = Int32.Parse(rrTimeOut.Text)
         nDSRCheck = Val(rrDSRCheck.Text)
+
+        ' This follows the same pattern as SendCommandRR: three empty BSTRs go in, and
+        ' crwReceiveResponseResult frees the pointers it gets back.
+        bpNothing = ConvertStringToAnsiBSTR(String.Empty)
+        bpResDATA = ConvertStringToAnsiBSTR(String.Empty)
+        bpCOMSTS = ConvertStringToAnsiBSTR(String.Empty)
 
         ReceiveResponse.Enabled = False ' ボタンコントロールを無効
         CallCrwFunction(New CrwReceiveResponseFunction(nPort, nRecDevinfo, lTimeouts, nDSRCheck, bpNothing, bpResDATA, bpCOMSTS, AddressOf crwReceiveResponseResultInvoker))

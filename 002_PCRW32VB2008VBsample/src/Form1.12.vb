@@ -328,9 +328,8 @@ Partial Friend Class Form1
 			cnt = 0
 			For bcd1 = 1 To Len(sbdqSendData.Text) Step 2
 				SendData = Mid(sbdqSendData.Text, bcd1, 2) 
-				' Unlike Val on the other pages, CByte raises an error for a pair that is not hex,
-				' and this call is not inside a Try.
-				SendDatas = CByte("&H" & SendData)
+				' As on the other pages, Val reads the pair as hex and gives 0 for one that is not hex.
+				SendDatas = Val("&H" & SendData)
 				sbdqSendBytes(cnt) = SendDatas
 				cnt = cnt + 1
 			Next 

@@ -126,6 +126,7 @@ Partial Friend Class Form1
         GetPortNames.Enabled = False
 
         CallCrwFunction(New CrwGetPortNamesFunction(_bpPortNames, _piNumOfPort, AddressOf Me.crwGetPortNamesResultInvoker))
+        System.Runtime.InteropServices.Marshal.FreeBSTR(FuncPortNames)
 
         GetPortNames.Enabled = True
         GetPortNames.Select()

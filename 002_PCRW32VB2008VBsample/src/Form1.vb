@@ -221,10 +221,10 @@ Partial Friend Class Form1
 	Private Shared Function crwSetHandshake(ByVal iPortNo As Short, ByVal iHandshake As Short) As Short
 	End Function
 	<DllImport("PCardRW32.dll", EntryPoint:="crwGetHandshakeStatus")> _
-	Private Shared Function crwGetHandshakeStatus(ByVal iPortNo As Short, ByVal piAutoHandshake As Integer) As Short
+	Private Shared Function crwGetHandshakeStatus(ByVal iPortNo As Short, ByRef piAutoHandshake As Short) As Short
 	End Function
 	<DllImport("PCardRW32.dll", EntryPoint:="crwGetLineStatus")> _
-	Private Shared Function crwGetLineStatus(ByVal iPortNo As Short, ByVal piCTSLine As Integer, ByVal piDSRLine As Integer, ByVal piRLSDLine As Integer) As Short
+	Private Shared Function crwGetLineStatus(ByVal iPortNo As Short, ByRef piCTSLine As Short, ByRef piDSRLine As Short, ByRef piRLSDLine As Short) As Short
 	End Function
 	''' <summary>
 	''' The three line states are each passed as a Short.

@@ -46,6 +46,8 @@ Friend Class Worker
 	Public Sub TerminateThread()
 		_exitThreadEvent.Set()
 		_Thread.Join()
+		_crwFunctionEvent.Close()
+		_exitThreadEvent.Close()
 	End Sub
 
 #End Region

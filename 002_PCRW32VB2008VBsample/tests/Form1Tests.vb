@@ -332,6 +332,11 @@ Public Class Form1Tests
 			Assert.Equal("ReturnValue: ""crwReceiveBinaryData""", F.LbRetValue.Text)
 			Result("0", "OK/ACK/RESPONSE")
 			Assert.Equal("1602AB03", F.rbdResData.Text)
+			' A pair that is not hex is sent as 00.
+			F.sbdqSendData.Text = "ZZ41"
+			Press(F.SendBinaryDataQR)
+			Press(F.ReceiveBinaryData)
+			Assert.Equal("0041", F.rbdResData.Text)
 		End Sub)
 	End Sub
 
