@@ -31,7 +31,7 @@ namespace PCRW32_VB2005
 			byte[] comData;
 			string result = "";
 			RetMsgInitialize();
-			if (Conversions.ToDouble(rbrResDataLen.Text) != 0)
+			if (Conversion.Val(rbrResDataLen.Text) != 0)
 			{
 				comData = new byte[Convert.ToInt16(Convert.ToInt16(Math.Round(Conversion.Val(rbrResDataLen.Text))) + 1)];
 			}
@@ -42,7 +42,7 @@ namespace PCRW32_VB2005
 			ReceiveBinaryReport.Enabled = false;
 			try
 			{
-				HData = Marshal.AllocHGlobal(4096);
+				HData = Marshal.AllocHGlobal(Math.Max(4096, (int) Math.Round(Conversion.Val(rbrResDataLen.Text))));
 				lramR = (short) (crwReceiveBinaryReport(Convert.ToInt16(Math.Round(Conversion.Val(rbrPortNo.Text))), (int) Math.Round(Conversion.Val(rbrTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbrRetryCount.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrDSRCheck.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrCTSCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbrResDataLen.Text))), ref ComDataLenRes));
 				comData = new byte[ComDataLenRes - 1 + 1];
 				Marshal.Copy(HData, comData, 0, ComDataLenRes);
@@ -176,7 +176,7 @@ namespace PCRW32_VB2005
 			byte[] comData;
 			string result = "";
 			RetMsgInitialize();
-			if (Conversions.ToDouble(rbdResDataLen.Text) != 0)
+			if (Conversion.Val(rbdResDataLen.Text) != 0)
 			{
 				comData = new byte[Convert.ToInt16(Convert.ToInt16(Math.Round(Conversion.Val(rbdResDataLen.Text))) + 1)];
 			}
@@ -187,7 +187,7 @@ namespace PCRW32_VB2005
 			ReceiveBinaryData.Enabled = false;
 			try
 			{
-				HData = Marshal.AllocHGlobal(4096);
+				HData = Marshal.AllocHGlobal(Math.Max(4096, (int) Math.Round(Conversion.Val(rbdResDataLen.Text))));
 				lramR = (short) (crwReceiveBinaryData(Convert.ToInt16(Math.Round(Conversion.Val(rbdPortNo.Text))), (int) Math.Round(Conversion.Val(rbdTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbdDSRCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbdResDataLen.Text))), ref ComDataLenRes));
 				comData = new byte[ComDataLenRes - 1 + 1];
 				Marshal.Copy(HData, comData, 0, ComDataLenRes);

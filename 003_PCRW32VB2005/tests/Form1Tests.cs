@@ -132,6 +132,15 @@ namespace PCRW32_VB2005.Tests
 			Assert.Equal("1602AA", form.rbrResData.Text);
 			Assert.Equal("3", form.rbrDataLenRes.Text);
 			Assert.StartsWith("crwReceiveBinaryReport = 0 ", form.RetVal.Text);
+			// An empty length asks for nothing; one above 4096 gets the whole report.
+			SendQR("1602AF");
+			form.rbrResDataLen.Text = "";
+			Click(form.ReceiveBinaryReport, 2);
+			Assert.Equal("0", form.rbrDataLenRes.Text);
+			SendQR(new string('5', 8400));
+			form.rbrResDataLen.Text = "5000";
+			Click(form.ReceiveBinaryReport, 2);
+			Assert.Equal("4203", form.rbrDataLenRes.Text);
 		}
 
 		[Fact]
@@ -170,6 +179,14 @@ namespace PCRW32_VB2005.Tests
 			Click(form.ReceiveBinaryData, 3);
 			Assert.Equal("1602", form.rbdResData.Text);
 			Assert.Equal("2", form.rbdDataLenRes.Text);
+			// An empty length asks for nothing; one above 4096 gets the whole answer.
+			form.rbdResDataLen.Text = "";
+			Click(form.ReceiveBinaryData, 3);
+			Assert.Equal("0", form.rbdDataLenRes.Text);
+			SendQR(new string('5', 8400));
+			form.rbdResDataLen.Text = "5000";
+			Click(form.ReceiveBinaryData, 3);
+			Assert.Equal("4201", form.rbdDataLenRes.Text);
 		}
 
 		[Fact]
