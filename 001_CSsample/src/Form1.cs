@@ -670,7 +670,7 @@ namespace CS_sample
 			short SelectedChecked;
 
 			short iDataLength = 0;
-			short iACK = 0;
+			short piDataLength = 0;
 			RefreshMsg();	//ラベルのクリア
 			sdrrResData.Clear();
 			sdrrResDataLen.Clear();
@@ -686,7 +686,7 @@ namespace CS_sample
 			string iWriteData = sdrrSendData.Text;
 			iDataLength=(short)(sdrrSendData.TextLength);
 
-			CallCrwFunction(new CrwSendDataRRFunction(iPortNo, iRetryCount, iTimeOut, SelectedChecked, iWriteData, iDataLength, ref bpResDATA, ref iACK, new CrwFunction.CrwFunctionResultHandler(crwSendDataRRResultInvoker)));
+			CallCrwFunction(new CrwSendDataRRFunction(iPortNo, iRetryCount, iTimeOut, SelectedChecked, iWriteData, iDataLength, ref bpResDATA, ref piDataLength, new CrwFunction.CrwFunctionResultHandler(crwSendDataRRResultInvoker)));
 		}
 
 		private void crwSendDataRRResult(short ret, ref IntPtr bpResDATA, ref short piDataLength)
@@ -854,13 +854,13 @@ namespace CS_sample
 		{
             RefreshMsg();	//Msg ラベルのクリア
 
-			IntPtr bpResCHARMSG = ConvertStringToAnsiBSTR("");
+			IntPtr bpResReserveF = ConvertStringToAnsiBSTR("");
+			IntPtr bpResRespF = ConvertStringToAnsiBSTR("");
+			IntPtr bpResStatF = ConvertStringToAnsiBSTR("");
+			IntPtr bpResReserveS = ConvertStringToAnsiBSTR("");
+			IntPtr bpResRespS = ConvertStringToAnsiBSTR("");
+			IntPtr bpResStatS = ConvertStringToAnsiBSTR("");
 			IntPtr bpResDATA = ConvertStringToAnsiBSTR("");
-			IntPtr bpBBCDATA = ConvertStringToAnsiBSTR("");
-			IntPtr bpBBCSTS = ConvertStringToAnsiBSTR("");
-			IntPtr bpACKMSG = ConvertStringToAnsiBSTR("");
-			IntPtr bpOVERERRFLG = ConvertStringToAnsiBSTR("");
-			IntPtr bpTIMEOUTFLG = ConvertStringToAnsiBSTR("");
 
 			short iPortNo = short.Parse(rdbcchfPortNo.Text);
 			short iACKJudge = short.Parse(rdbcchfiACKJudge.Text);
@@ -868,7 +868,7 @@ namespace CS_sample
 			short iSelectedChecked = short.Parse(rdbcchfDSRCheck.Text);
 			short iDataLength=0;
 
-			CallCrwFunction(new CrwReceiveDataBCCHFFunction(iPortNo, iACKJudge, iTimeOut , iSelectedChecked, ref bpResCHARMSG, ref bpResDATA, ref bpBBCDATA, ref bpBBCSTS, ref bpACKMSG, ref bpOVERERRFLG, ref bpTIMEOUTFLG, ref iDataLength, new CrwFunction.CrwFunctionResultHandler(crwReceiveDataBCCHFResultInvoker)));
+			CallCrwFunction(new CrwReceiveDataBCCHFFunction(iPortNo, iACKJudge, iTimeOut , iSelectedChecked, ref bpResReserveF, ref bpResRespF, ref bpResStatF, ref bpResReserveS, ref bpResRespS, ref bpResStatS, ref bpResDATA, ref iDataLength, new CrwFunction.CrwFunctionResultHandler(crwReceiveDataBCCHFResultInvoker)));
 		}
 	}
 }
