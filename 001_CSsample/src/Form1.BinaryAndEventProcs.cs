@@ -558,25 +558,25 @@ namespace CS_sample
 			RefreshMsg();
 
 			short lPortNo = Int16.Parse(opPortNo.Text);
-			short iDTREnable;
-			// The DSR box drives the DTR flag and the CTS box drives the RTS flag, each sent as 1
+			short iDSRCheck;
+			// The DSR box switches the DSR check and the CTS box the CTS check, each sent as 1
 			// or 0.
 			if (ChBoxDSR.Checked == true)
 			{
-				iDTREnable = 1;
+				iDSRCheck = 1;
 			}
 			else
 			{
-				iDTREnable = 0;
+				iDSRCheck = 0;
 			}
-			short iRTSEnable;
+			short iCTSCheck;
 			if (chBoxCTS.Checked == true)
 			{
-				iRTSEnable = 1;
+				iCTSCheck = 1;
 			}
 			else
 			{
-				iRTSEnable = 0;
+				iCTSCheck = 0;
 			}
 
 			// The button is disabled until crwComDSRCTSswResult re-enables it, which blocks a
@@ -584,8 +584,8 @@ namespace CS_sample
 			ComDSRCTSsw.Enabled=false;
 			CallCrwFunction( new CrwComDSRCTSswFunction(
 				lPortNo,
-				iDTREnable,
-				iRTSEnable,
+				iDSRCheck,
+				iCTSCheck,
 				new CrwFunction.CrwFunctionResultHandler(crwComDSRCTSswResultInvoker) ) );
 
 		}
