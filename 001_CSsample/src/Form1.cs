@@ -427,12 +427,12 @@ namespace CS_sample
 			short SelectedChecked = short.Parse(scrDSRCheck.Text);
 			string iCmdCode = scrCmdCode.Text;
 			string iCmdParam = scrCmdParam.Text;
-			short PCarameterLen=(short)(scrCmdParam.TextLength);
+			short iParameterLength=(short)(scrCmdParam.TextLength);
 
 
 
 
-			CallCrwFunction(new CrwSendCommandRRFunction(iPortNo, iRecMode, iTimeOut, iBusyTimeOut, SelectedChecked, iCmdCode, iCmdParam, PCarameterLen, ref bpCOMSTS, ref bpERRSEN, ref bpResDATA, new CrwFunction.CrwFunctionResultHandler(crwSendCommandRRResultInvoker)));
+			CallCrwFunction(new CrwSendCommandRRFunction(iPortNo, iRecMode, iTimeOut, iBusyTimeOut, SelectedChecked, iCmdCode, iCmdParam, iParameterLength, ref bpCOMSTS, ref bpERRSEN, ref bpResDATA, new CrwFunction.CrwFunctionResultHandler(crwSendCommandRRResultInvoker)));
 
 
 		}
@@ -470,13 +470,13 @@ namespace CS_sample
 			short iPortNo = short.Parse(scPortNo.Text);
 			uint iTimeOut = (uint )(int.Parse(scTimeOut.Text));
 			short SelectedChecked = short.Parse(scDSRCheck.Text);
-			short PCarameterLen;
+			short iParameterLength;
 
 			string iCmdCode = scCmdCode.Text;
 			string iCmdParam = scCmdParam.Text;
-			PCarameterLen=(short)(scCmdParam.TextLength);
+			iParameterLength=(short)(scCmdParam.TextLength);
 
-			CallCrwFunction(new CrwSendCommandFunction(iPortNo, iTimeOut, SelectedChecked, iCmdCode, iCmdParam, PCarameterLen, new CrwFunction.CrwFunctionResultHandler(crwSendCommandResultInvoker)));
+			CallCrwFunction(new CrwSendCommandFunction(iPortNo, iTimeOut, SelectedChecked, iCmdCode, iCmdParam, iParameterLength, new CrwFunction.CrwFunctionResultHandler(crwSendCommandResultInvoker)));
 		}
 
 		private void crwSendCommandResult(short ret)
@@ -725,13 +725,13 @@ namespace CS_sample
 			iPortNo = short.Parse(sdbccPortNo.Text);
 			ACKCount = short.Parse(sdbccACKCount.Text);
 			iRetryCount = short.Parse(sdbccRetryCount.Text);
-			short seltxt_i = short.Parse(sdbccDSRCheck.Text);
+			short SelectedChecked = short.Parse(sdbccDSRCheck.Text);
 			iTimeOut = uint.Parse(sdbccTimeOut.Text);
 			string iWriteData = sdbccSendData.Text;
 			iDataLength=(short)(sdbccSendData.TextLength);
 
 
-			CallCrwFunction(new CrwSendDataBCCFunction(iPortNo, ACKCount,iRetryCount, iTimeOut ,seltxt_i, iWriteData, iDataLength, new CrwFunction.CrwFunctionResultHandler(crwSendDataBCCResultInvoker)));
+			CallCrwFunction(new CrwSendDataBCCFunction(iPortNo, ACKCount,iRetryCount, iTimeOut ,SelectedChecked, iWriteData, iDataLength, new CrwFunction.CrwFunctionResultHandler(crwSendDataBCCResultInvoker)));
 		}
 
 
