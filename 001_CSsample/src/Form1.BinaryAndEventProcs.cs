@@ -227,7 +227,7 @@ namespace CS_sample
 			string buf="";
 			// The received count bounds the loop, not the array length, so the hex text holds
 			// exactly the reported number of bytes.
-			for (i=0; i < (int)piDataLengthReceived; ++i)
+			for (i=0; i < piDataLengthReceived; ++i)
 			{
 				BinToStr(lpReceiveData[i],ref buf);
 				// Each byte is appended in turn through the shared buf string, after the box was

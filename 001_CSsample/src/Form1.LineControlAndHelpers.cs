@@ -93,8 +93,8 @@ namespace CS_sample
 			RefreshMsg();
 			// Int16.Parse throws on empty, non-numeric or out-of-range text, and the call below is
 			// then never made. This applies to every parse in the click handlers.
-			short iPortNo = (short) Int16.Parse(shPortNo.Text);
-			short iHandshake = (short) Int16.Parse(shHandshake.Text);
+			short iPortNo = Int16.Parse(shPortNo.Text);
+			short iHandshake = Int16.Parse(shHandshake.Text);
 			// The result comes back through crwSetHandshakeResultInvoker, which may run on a
 			// worker thread, so no UI is touched here after the call.
 			CallCrwFunction(new CrwSetHandshakeFunction(iPortNo,iHandshake, new CrwFunction.CrwFunctionResultHandler(this.crwSetHandshakeResultInvoker)));
@@ -123,7 +123,7 @@ namespace CS_sample
 			// piAutoHandshake is only an initial value passed to the function object. The result
 			// shown comes from that object's _piAutoHandshake, not from this local.
 			short iPortNo,piAutoHandshake = 0;
-			iPortNo = (short) Int16.Parse(shPortNo.Text);
+			iPortNo = Int16.Parse(shPortNo.Text);
 			CallCrwFunction(new CrwGetHandshakeStatusFunction(iPortNo,ref piAutoHandshake, new CrwFunction.CrwFunctionResultHandler(this.crwGetHandshakeStatusResultInvoker)));
 		}
 			
@@ -146,7 +146,7 @@ namespace CS_sample
 			// These locals only seed the function object. Its fields carry the line states back to
 			// crwGetLineStatusResult.
 			short iPortNo,piCTSLine = 0,piDSRLine = 0,piRLSDLine =0;
-			iPortNo = (short) Int16.Parse(glsPortNo.Text);
+			iPortNo = Int16.Parse(glsPortNo.Text);
 			CallCrwFunction(new CrwGetLineStatusFunction(iPortNo,ref piCTSLine ,ref piDSRLine ,ref piRLSDLine, new CrwFunction.CrwFunctionResultHandler(this.crwGetLineStatusResultInvoker)));
 		}
 
@@ -168,10 +168,10 @@ namespace CS_sample
 		private void SetLineControl_Click(object sender, System.EventArgs e)
 		{	
 			RefreshMsg();
-			short iPortNo = (short) Int16.Parse(slcPortNo.Text);
-			short iDTRSet = (short) Int16.Parse(slcDTRSet.Text);
-			short iRTSSet = (short) Int16.Parse(slcRTSSet.Text);
-			short iBreakSet = (short) Int16.Parse(slcBreakSet.Text);
+			short iPortNo = Int16.Parse(slcPortNo.Text);
+			short iDTRSet = Int16.Parse(slcDTRSet.Text);
+			short iRTSSet = Int16.Parse(slcRTSSet.Text);
+			short iBreakSet = Int16.Parse(slcBreakSet.Text);
 			CallCrwFunction(new CrwSetLineControlFunction(iPortNo,iDTRSet,iRTSSet,iBreakSet, new CrwFunction.CrwFunctionResultHandler(this.crwSetLineControlResultInvoker)));
 		}
 
@@ -196,14 +196,14 @@ namespace CS_sample
 			pidsERRSEN.Clear();
 			pidsERRSEN.Refresh();
          
-			short  iPortNo      = (short) Int16.Parse(pidsPortNo.Text);
-			short  iRetryCount  = (short) Int16.Parse(pidsRetryCount.Text);
-			short  iDSRCheck    = (short) Int16.Parse(pidsDSRCheck.Text);
-			short  iCTSCheck    = (short) Int16.Parse(pidsCTSCheck.Text);
-			short  iWidth       = (short) Int16.Parse(pidsWidth.Text);
-			short  iHeith       = (short) Int16.Parse(pidsHeith.Text);
-			short  iStartX      = (short) Int16.Parse(pidsStartX.Text);
-			short  iStartY      = (short) Int16.Parse(pidsStartY.Text);
+			short  iPortNo      = Int16.Parse(pidsPortNo.Text);
+			short  iRetryCount  = Int16.Parse(pidsRetryCount.Text);
+			short  iDSRCheck    = Int16.Parse(pidsDSRCheck.Text);
+			short  iCTSCheck    = Int16.Parse(pidsCTSCheck.Text);
+			short  iWidth       = Int16.Parse(pidsWidth.Text);
+			short  iHeith       = Int16.Parse(pidsHeith.Text);
+			short  iStartX      = Int16.Parse(pidsStartX.Text);
+			short  iStartY      = Int16.Parse(pidsStartY.Text);
 			uint   ulTimeOut    = (uint) Int32.Parse(pidsTimeOut.Text);
 			uint   ulComBufSize = (uint) Int32.Parse(pidsComBufferSize.Text);
 			string szPathFileName   = pidsstrPathFileName.Text;
@@ -252,13 +252,13 @@ namespace CS_sample
 			ibbsERRSEN.Clear();
 			ibbsERRSEN.Refresh();
 
-			short  iPortNo      = (short) Int16.Parse(ibbsPortNo.Text);
-			short  iRetryCount  = (short) Int16.Parse(ibbsRetryCount.Text);
-			short  iDSRCheck    = (short) Int16.Parse(ibbsDSRCheck.Text);
-			short  iCTSCheck    = (short) Int16.Parse(ibbsCTSCheck.Text);
-			short  iWidth       = (short) Int16.Parse(ibbsWidth.Text);
-			short  iHeith       = (short) Int16.Parse(ibbsHeith.Text);
-			short  iStartY      = (short) Int16.Parse(ibbsStartY.Text);
+			short  iPortNo      = Int16.Parse(ibbsPortNo.Text);
+			short  iRetryCount  = Int16.Parse(ibbsRetryCount.Text);
+			short  iDSRCheck    = Int16.Parse(ibbsDSRCheck.Text);
+			short  iCTSCheck    = Int16.Parse(ibbsCTSCheck.Text);
+			short  iWidth       = Int16.Parse(ibbsWidth.Text);
+			short  iHeith       = Int16.Parse(ibbsHeith.Text);
+			short  iStartY      = Int16.Parse(ibbsStartY.Text);
 			uint   ulTimeOut    = (uint) Int32.Parse(ibbsTimeOut.Text);
 			uint   ulComBufSize = (uint) Int32.Parse(ibbsComBufferSize.Text);
 			string szPathFileName   = ibbsstrPathFileName.Text;
@@ -1043,8 +1043,7 @@ namespace CS_sample
 			index = data.IndexOf(token) ;
 			if(offsetflag == true && index >= 0)
 			{
-				string text = token ;
-				index = index + (text.Length -1);
+				index = index + (token.Length -1);
 			}
 		}
 
