@@ -58,8 +58,7 @@ namespace PCRW32_VB2005
 				Marshal.FreeHGlobal(HData);
 			}
 			ReceiveBinaryReport.Enabled = true;
-			int ForEndVar1 = ComDataLenRes - 1;
-			for (i = 0; i <= ForEndVar1; i++)
+			for (i = 0; i <= ComDataLenRes - 1; i++)
 			{
 				result = result + Strings.Right("0" + Conversion.Hex(comData[i]), 2);
 			}
@@ -203,8 +202,7 @@ namespace PCRW32_VB2005
 				Marshal.FreeHGlobal(HData);
 			}
 			ReceiveBinaryData.Enabled = true;
-			int ForEndVar3 = ComDataLenRes - 1;
-			for (i = 0; i <= ForEndVar3; i++)
+			for (i = 0; i <= ComDataLenRes - 1; i++)
 			{
 				result = result + Strings.Right("0" + Conversion.Hex(comData[i]), 2);
 			}
@@ -556,8 +554,7 @@ namespace PCRW32_VB2005
 			{
 				FrmEVT_RXCHAR_Return.Enabled = true;
 				
-				int ForEndVar4 = 5;
-				for (short intI = 0; intI <= ForEndVar4; intI++)
+				for (short intI = 0; intI <= 5; intI++)
 				{
 					OpEVT_RXCHAR_Return[intI].Enabled = true;
 				}
@@ -566,8 +563,7 @@ namespace PCRW32_VB2005
 			{
 				FrmEVT_RXCHAR_Return.Enabled = false;
 				
-				int ForEndVar5 = 5;
-				for (short intI = 0; intI <= ForEndVar5; intI++)
+				for (short intI = 0; intI <= 5; intI++)
 				{
 					OpEVT_RXCHAR_Return[intI].Enabled = false;
 				}
@@ -578,23 +574,20 @@ namespace PCRW32_VB2005
 		{
 			if (cepCheckAll.CheckState == System.Windows.Forms.CheckState.Checked)
 			{
-				int ForEndVar6 = 9;
-				for (short i = 0; i <= ForEndVar6; i++)
+				for (short i = 0; i <= 9; i++)
 				{
 					cepCheck[i].Enabled = false;
 				}
 
 				FrmEVT_RXCHAR_Return.Enabled = true;
-				int ForEndVar7 = 5;
-				for (short i = 0; i <= ForEndVar7; i++)
+				for (short i = 0; i <= 5; i++)
 				{
 					OpEVT_RXCHAR_Return[i].Enabled = true;
 				}
 			}
 			else
 			{
-				int ForEndVar8 = 9;
-				for (short i = 0; i <= ForEndVar8; i++)
+				for (short i = 0; i <= 9; i++)
 				{
 					cepCheck[i].Enabled = true;
 				}
@@ -602,8 +595,7 @@ namespace PCRW32_VB2005
 				{
 					FrmEVT_RXCHAR_Return.Enabled = true;
 					
-					int ForEndVar10 = 5;
-					for (short i = 0; i <= ForEndVar10; i++)
+					for (short i = 0; i <= 5; i++)
 					{
 						OpEVT_RXCHAR_Return[i].Enabled = true;
 					}
@@ -612,8 +604,7 @@ namespace PCRW32_VB2005
 				{
 					FrmEVT_RXCHAR_Return.Enabled = false;
 					
-					int ForEndVar11 = 5;
-					for (short i = 0; i <= ForEndVar11; i++)
+					for (short i = 0; i <= 5; i++)
 					{
 						OpEVT_RXCHAR_Return[i].Enabled = false;
 					}
@@ -662,8 +653,7 @@ namespace PCRW32_VB2005
 			if (rbepCheckALL.CheckState == System.Windows.Forms.CheckState.Checked)
 			{
 				
-				int ForEndVar12 = 7;
-				for (short i = 0; i <= ForEndVar12; i++)
+				for (short i = 0; i <= 7; i++)
 				{
 					rbepCheck[i].Enabled = false;
 				}
@@ -671,8 +661,7 @@ namespace PCRW32_VB2005
 			else
 			{
 				
-				int ForEndVar13 = 7;
-				for (short i = 0; i <= ForEndVar13; i++)
+				for (short i = 0; i <= 7; i++)
 				{
 					rbepCheck[i].Enabled = true;
 				}
@@ -684,8 +673,7 @@ namespace PCRW32_VB2005
 			if (repCheckAll.CheckState == System.Windows.Forms.CheckState.Checked)
 			{
 				
-				int ForEndVar14 = 9;
-				for (short i = 0; i <= ForEndVar14; i++)
+				for (short i = 0; i <= 9; i++)
 				{
 					repCheck[i].Enabled = false;
 				}
@@ -693,8 +681,7 @@ namespace PCRW32_VB2005
 			else
 			{
 				
-				int ForEndVar15 = 9;
-				for (short i = 0; i <= ForEndVar15; i++)
+				for (short i = 0; i <= 9; i++)
 				{
 					repCheck[i].Enabled = true;
 				}
