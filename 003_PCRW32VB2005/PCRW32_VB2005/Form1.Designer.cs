@@ -21,13 +21,11 @@ namespace PCRW32_VB2005
 		{
 			short ComDataLenRes = default;
 			IntPtr HData = default;
-			short lramR = default;
-			string ResDataStr = "";
+			short retVal = default;
 			SendFlag = 0;
 			rbrResData.Text = "";
 			rbrDataLenRes.Text = "";
 			short i;
-			short retVal = 0;
 			byte[] comData;
 			string result = "";
 			RetMsgInitialize();
@@ -43,7 +41,7 @@ namespace PCRW32_VB2005
 			try
 			{
 				HData = Marshal.AllocHGlobal(Math.Max(4096, (int) Math.Round(Conversion.Val(rbrResDataLen.Text))));
-				lramR = (short) (crwReceiveBinaryReport(Convert.ToInt16(Math.Round(Conversion.Val(rbrPortNo.Text))), (int) Math.Round(Conversion.Val(rbrTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbrRetryCount.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrDSRCheck.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrCTSCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbrResDataLen.Text))), ref ComDataLenRes));
+				retVal = (short) (crwReceiveBinaryReport(Convert.ToInt16(Math.Round(Conversion.Val(rbrPortNo.Text))), (int) Math.Round(Conversion.Val(rbrTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbrRetryCount.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrDSRCheck.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrCTSCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbrResDataLen.Text))), ref ComDataLenRes));
 				comData = new byte[ComDataLenRes - 1 + 1];
 				Marshal.Copy(HData, comData, 0, ComDataLenRes);
 			}
@@ -67,7 +65,7 @@ namespace PCRW32_VB2005
 			ToolTip1.SetToolTip(rbrResData, result);
 			rbrDataLenRes.Text = Conversions.ToString(ComDataLenRes);
 			string resText = ReceiveBinaryReport.Text;
-			DisplayResult(lramR, ref resText);
+			DisplayResult(retVal, ref resText);
 			ReceiveBinaryReport.Text = resText;
 		}
 
@@ -166,10 +164,9 @@ namespace PCRW32_VB2005
 		{
 			short ComDataLenRes = default;
 			IntPtr HData = default;
-			short lramR = default;
+			short retVal = default;
 			SendFlag = 0;
 			short i;
-			short retVal = 0;
 			rbdResData.Text = "";
 			rbdDataLenRes.Text = "";
 			byte[] comData;
@@ -187,7 +184,7 @@ namespace PCRW32_VB2005
 			try
 			{
 				HData = Marshal.AllocHGlobal(Math.Max(4096, (int) Math.Round(Conversion.Val(rbdResDataLen.Text))));
-				lramR = (short) (crwReceiveBinaryData(Convert.ToInt16(Math.Round(Conversion.Val(rbdPortNo.Text))), (int) Math.Round(Conversion.Val(rbdTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbdDSRCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbdResDataLen.Text))), ref ComDataLenRes));
+				retVal = (short) (crwReceiveBinaryData(Convert.ToInt16(Math.Round(Conversion.Val(rbdPortNo.Text))), (int) Math.Round(Conversion.Val(rbdTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbdDSRCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbdResDataLen.Text))), ref ComDataLenRes));
 				comData = new byte[ComDataLenRes - 1 + 1];
 				Marshal.Copy(HData, comData, 0, ComDataLenRes);
 			}
@@ -211,7 +208,7 @@ namespace PCRW32_VB2005
 			ToolTip1.SetToolTip(rbdResData, result);
 			rbdDataLenRes.Text = Conversions.ToString(ComDataLenRes);
 			string resText = ReceiveBinaryData.Text;
-			DisplayResult(lramR, ref resText);
+			DisplayResult(retVal, ref resText);
 			ReceiveBinaryData.Text = resText;
 		}
 
