@@ -6,7 +6,7 @@ Partial Friend Class Form1
 	Inherits System.Windows.Forms.Form
 	
 #Region "Windows Form Designer generated code "
-	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart6()
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeBinaryAndCallbackTabs()
         Me.sbcpTimeOut.Size = New System.Drawing.Size(37, 21)
         Me.sbcpTimeOut.TabIndex = 65
         Me.sbcpTimeOut.Text = "3000"

@@ -1,7 +1,7 @@
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 #Region "Windows フォーム デザイナで生成されたコード "
-    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart2()
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeEventChecksAndButtons()
 		Me._OpEVT_RXCHAR_Return_2.UseVisualStyleBackColor = False
 		Me._OpEVT_RXCHAR_Return_1.BackColor = System.Drawing.SystemColors.Control
 		Me._OpEVT_RXCHAR_Return_1.Cursor = System.Windows.Forms.Cursors.Default

@@ -991,14 +991,14 @@ Partial Class Form1
         Me._OpEVT_RXCHAR_Return_2.TabStop = True
         Me._OpEVT_RXCHAR_Return_2.Text = "crwReceiveBinaryReprot"
         Me.ToolTip1.SetToolTip(Me._OpEVT_RXCHAR_Return_2, "crwReceiveBinaryReprot(UHF帯RFIDコマンド受信関数)")
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
-        InitializeComponentPart5()
-        InitializeComponentPart6()
-        InitializeComponentPart7()
-        InitializeComponentPart8()
-        InitializeComponentPart9()
+        InitializeEventChecksAndButtons()
+        InitializePortFrameAndTabs()
+        InitializePollingAndNormalTabs()
+        InitializeNormalAndUhfBinaryTabs()
+        InitializeBinaryAndCallbackTabs()
+        InitializeCallbackAndBccTabs()
+        InitializeBccAndLineControlTabs()
+        InitializeLineControlTabAndForm()
     End Sub
 #End Region
 

@@ -2,7 +2,7 @@ Partial Class Form1
     Inherits System.Windows.Forms.Form
 
 #Region "Windows フォーム デザイナで生成されたコード "
-    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart9()
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeLineControlTabAndForm()
         Me.Label21.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label21.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label21.Location = New System.Drawing.Point(300, 27)

@@ -9,7 +9,7 @@ Partial Friend Class Form1
 	'
 #Region " Designer generated code "
 	
-	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart5()
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeNormalAndUhfBinaryTabs()
         Me.Label40.TabIndex = 47
         Me.Label40.Text = "PortNo                DSRCheck"
         '

@@ -2,7 +2,7 @@ Partial Class Form1
 	Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializePollingAndNormalTabs()
         Me.Frame1.Controls.Add(Label6)
         Me.Frame1.Controls.Add(Label1)
         Me.Frame1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

@@ -4,7 +4,7 @@ Imports Microsoft.VisualBasic.Compatibility
 Partial Friend Class Form1
 	Inherits System.Windows.Forms.Form
 	
-	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart3()
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializePortFrameAndTabs()
 		Me.GetPortNames.Cursor = System.Windows.Forms.Cursors.Default
 		Me.GetPortNames.Font = New System.Drawing.Font("Arial", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.GetPortNames.ForeColor = System.Drawing.SystemColors.ControlText
