@@ -215,49 +215,49 @@ namespace PCRW32_VB2005
 		private void ComDSRCTSsw_Click(System.Object sender, System.EventArgs e)
 		{
 			short retVal;
-			short lramR = 0, lramR2 = 0;
+			short ctsSwitch = 0, dsrSwitch = 0;
 
 			RetVal.Text = "";
 			short intPortNo = Convert.ToInt16(Math.Round(Conversion.Val(cpPortNo.Text)));
 
 			if (ChDSRsw.Checked)
 			{
-				lramR2 = 1;
+				dsrSwitch = 1;
 			}
 			else if (ChDSRsw.Checked == false)
 			{
-				lramR2 = 0;
+				dsrSwitch = 0;
 			}
 
 			if (ChCTSsw.Checked)
 			{
-				lramR = 1;
+				ctsSwitch = 1;
 			}
 			else if (ChCTSsw.Checked == false)
 			{
-				lramR = 0;
+				ctsSwitch = 0;
 			}
-			retVal = Convert.ToInt16(crwComDSRCTSsw(intPortNo, lramR2, lramR));
+			retVal = Convert.ToInt16(crwComDSRCTSsw(intPortNo, dsrSwitch, ctsSwitch));
 			if (retVal == 0)
 			{
-				scrDSRCheck.Text = lramR2.ToString();
-				scDSRCheck.Text = lramR2.ToString();
-				rrDSRCheck.Text = lramR2.ToString();
-				sdDSRCheck.Text = lramR2.ToString();
-				DSRCheck.Text = lramR2.ToString();
-				sbcDSRCheck.Text = lramR2.ToString();
-				sbcCTSCheck.Text = lramR.ToString();
-				sbdDSRCheck.Text = lramR2.ToString();
-				sbdCTSCheck.Text = lramR.ToString();
-				rbrDSRCheck.Text = lramR2.ToString();
-				rbrCTSCheck.Text = lramR.ToString();
-				sbdqDSRCheck.Text = lramR2.ToString();
-				sbdqCTSCheck.Text = lramR.ToString();
-				rbdDSRCheck.Text = lramR2.ToString();
-				sdrrDSRCheck.Text = lramR2.ToString();
-				sdbccDSRCheck.Text = lramR2.ToString();
-				rdbccDSRCheck.Text = lramR2.ToString();
-				rdbcchfDSRCheck.Text = lramR2.ToString();
+				scrDSRCheck.Text = dsrSwitch.ToString();
+				scDSRCheck.Text = dsrSwitch.ToString();
+				rrDSRCheck.Text = dsrSwitch.ToString();
+				sdDSRCheck.Text = dsrSwitch.ToString();
+				DSRCheck.Text = dsrSwitch.ToString();
+				sbcDSRCheck.Text = dsrSwitch.ToString();
+				sbcCTSCheck.Text = ctsSwitch.ToString();
+				sbdDSRCheck.Text = dsrSwitch.ToString();
+				sbdCTSCheck.Text = ctsSwitch.ToString();
+				rbrDSRCheck.Text = dsrSwitch.ToString();
+				rbrCTSCheck.Text = ctsSwitch.ToString();
+				sbdqDSRCheck.Text = dsrSwitch.ToString();
+				sbdqCTSCheck.Text = ctsSwitch.ToString();
+				rbdDSRCheck.Text = dsrSwitch.ToString();
+				sdrrDSRCheck.Text = dsrSwitch.ToString();
+				sdbccDSRCheck.Text = dsrSwitch.ToString();
+				rdbccDSRCheck.Text = dsrSwitch.ToString();
+				rdbcchfDSRCheck.Text = dsrSwitch.ToString();
 			}
 			string funcName = "crwComDSRCTSsw";
 			DisplayResult(retVal, ref funcName);
