@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.IO.Ports
 Imports System.Runtime.InteropServices
-Imports CrwFunctionLibrary
 
 Partial Friend Class Form1
     Inherits System.Windows.Forms.Form

@@ -1,5 +1,4 @@
 Imports System.Runtime.InteropServices
-Imports PCardRW32.clsPublicFunc
 Imports Microsoft.VisualBasic.Compatibility
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
