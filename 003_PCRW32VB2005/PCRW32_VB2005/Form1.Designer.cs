@@ -10,7 +10,6 @@ using Microsoft.VisualBasic;
 using System.Diagnostics;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
-using static Microsoft.VisualBasic.CompilerServices.Utils;
 
 namespace PCRW32_VB2005
 {
@@ -41,8 +40,8 @@ namespace PCRW32_VB2005
 			try
 			{
 				HData = Marshal.AllocHGlobal(Math.Max(4096, (int) Math.Round(Conversion.Val(rbrResDataLen.Text))));
-				retVal = (short) (crwReceiveBinaryReport(Convert.ToInt16(Math.Round(Conversion.Val(rbrPortNo.Text))), (int) Math.Round(Conversion.Val(rbrTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbrRetryCount.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrDSRCheck.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrCTSCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbrResDataLen.Text))), ref ComDataLenRes));
-				comData = new byte[ComDataLenRes - 1 + 1];
+				retVal = crwReceiveBinaryReport(Convert.ToInt16(Math.Round(Conversion.Val(rbrPortNo.Text))), (int) Math.Round(Conversion.Val(rbrTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbrRetryCount.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrDSRCheck.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrCTSCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbrResDataLen.Text))), ref ComDataLenRes);
+				comData = new byte[ComDataLenRes];
 				Marshal.Copy(HData, comData, 0, ComDataLenRes);
 			}
 			catch (Exception exc)
@@ -84,7 +83,7 @@ namespace PCRW32_VB2005
 			object loopState = default;
 			short cnt = default;
 			byte[] comSendData;
-			object ret1;
+			short ret1;
 			if (Strings.Len(sbdqSendData.Text) % 2 != 0)
 			{
 				Interaction.MsgBox("偶数ではありません");
@@ -117,9 +116,9 @@ namespace PCRW32_VB2005
 				ret1 = crwSendBinaryDataQR(Convert.ToInt16(Math.Round(Conversion.Val(sbdqPortNo.Text))), (int) Math.Round(Conversion.Val(sbdqTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(sbdqDSRCheck.Text))), Convert.ToInt16(Math.Round(Conversion.Val(sbdqCTSCheck.Text))), comSendData, cnt);
 				SendBinaryDataQR.Enabled = true;
 				string resText = SendBinaryDataQR.Text;
-				DisplayResult(Conversions.ToShort(ret1), ref resText);
+				DisplayResult(ret1, ref resText);
 				SendBinaryDataQR.Text = resText;
-				if (Operators.ConditionalCompareObjectEqual(ret1, (short) 0, false))
+				if (ret1 == 0)
 				{
 					if (OpSendBinaryDataQR[1].Checked)
 					{
@@ -184,8 +183,8 @@ namespace PCRW32_VB2005
 			try
 			{
 				HData = Marshal.AllocHGlobal(Math.Max(4096, (int) Math.Round(Conversion.Val(rbdResDataLen.Text))));
-				retVal = (short) (crwReceiveBinaryData(Convert.ToInt16(Math.Round(Conversion.Val(rbdPortNo.Text))), (int) Math.Round(Conversion.Val(rbdTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbdDSRCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbdResDataLen.Text))), ref ComDataLenRes));
-				comData = new byte[ComDataLenRes - 1 + 1];
+				retVal = crwReceiveBinaryData(Convert.ToInt16(Math.Round(Conversion.Val(rbdPortNo.Text))), (int) Math.Round(Conversion.Val(rbdTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbdDSRCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbdResDataLen.Text))), ref ComDataLenRes);
+				comData = new byte[ComDataLenRes];
 				Marshal.Copy(HData, comData, 0, ComDataLenRes);
 			}
 			catch (Exception exc)
@@ -237,7 +236,7 @@ namespace PCRW32_VB2005
 			{
 				ctsSwitch = 0;
 			}
-			retVal = Convert.ToInt16(crwComDSRCTSsw(intPortNo, dsrSwitch, ctsSwitch));
+			retVal = crwComDSRCTSsw(intPortNo, dsrSwitch, ctsSwitch);
 			if (retVal == 0)
 			{
 				scrDSRCheck.Text = dsrSwitch.ToString();
@@ -307,13 +306,13 @@ namespace PCRW32_VB2005
 			{
 				SetResponseEventProc.Enabled = false;
 				ResponseEventCallBack = new ResponseEventDelegate(ResponseEvent);
-				retVal = Convert.ToInt16(crwSetResponseEventProc(Convert.ToInt16(Math.Round(Conversion.Val(repPortNo.Text))), (short) Math.Round(Conversion.Val(repRecMode.Text)), (int) Math.Round(Conversion.Val(repTimeOut.Text)), ResponseEventCallBack, 0, lngMask));
+				retVal = crwSetResponseEventProc(Convert.ToInt16(Math.Round(Conversion.Val(repPortNo.Text))), (short) Math.Round(Conversion.Val(repRecMode.Text)), (int) Math.Round(Conversion.Val(repTimeOut.Text)), ResponseEventCallBack, 0, lngMask);
 				SetResponseEventProc.Enabled = true;
 			}
 			else if (repCancel.Checked)
 			{
 				SetResponseEventProc.Enabled = false;
-				retVal = Convert.ToInt16(crwSetResponseEventProc(Convert.ToInt16(Math.Round(Conversion.Val(repPortNo.Text))), (short) Math.Round(Conversion.Val(repRecMode.Text)), (int) Math.Round(Conversion.Val(repTimeOut.Text)), null, 0, lngMask));
+				retVal = crwSetResponseEventProc(Convert.ToInt16(Math.Round(Conversion.Val(repPortNo.Text))), (short) Math.Round(Conversion.Val(repRecMode.Text)), (int) Math.Round(Conversion.Val(repTimeOut.Text)), null, 0, lngMask);
 				SetResponseEventProc.Enabled = true;
 			}
 			string resText = SetResponseEventProc.Text;
@@ -370,13 +369,13 @@ namespace PCRW32_VB2005
 			{
 				SetReceiveBinaryEventProc.Enabled = false;
 				BinaryEventCallBack = new BinaryEventDelegate(BinaryEvent);
-				retVal = Convert.ToInt16(crwSetReceiveBinaryEventProc(Convert.ToInt16(Math.Round(Conversion.Val(rbepPortNo.Text))), (int) Math.Round(Conversion.Val(rbepTimeOut.Text)), BinaryEventCallBack, 0, lngMask));
+				retVal = crwSetReceiveBinaryEventProc(Convert.ToInt16(Math.Round(Conversion.Val(rbepPortNo.Text))), (int) Math.Round(Conversion.Val(rbepTimeOut.Text)), BinaryEventCallBack, 0, lngMask);
 				SetReceiveBinaryEventProc.Enabled = true;
 			}
 			else if (rbepCancel.Checked)
 			{
 				SetReceiveBinaryEventProc.Enabled = false;
-				retVal = Convert.ToInt16(crwSetReceiveBinaryEventProc(Convert.ToInt16(Math.Round(Conversion.Val(rbepPortNo.Text))), (int) Math.Round(Conversion.Val(rbepTimeOut.Text)), null, 0, lngMask));
+				retVal = crwSetReceiveBinaryEventProc(Convert.ToInt16(Math.Round(Conversion.Val(rbepPortNo.Text))), (int) Math.Round(Conversion.Val(rbepTimeOut.Text)), null, 0, lngMask);
 				SetReceiveBinaryEventProc.Enabled = true;
 			}
 			string resText = SetReceiveBinaryEventProc.Text;
@@ -486,7 +485,7 @@ namespace PCRW32_VB2005
 			{
 				ChkGetLOG.Checked = true;
 			}
-			else if ((Operators.CompareString(@DLLMajor, "2", false) == 0 & Operators.CompareString(intINIF, "-1", false) == 0) | (Operators.CompareString(@DLLMajor, "1", false) == 0 & Operators.CompareString(intINIF, "0", false) == 0))
+			else if ((Operators.CompareString(DLLMajor, "2", false) == 0 & Operators.CompareString(intINIF, "-1", false) == 0) | (Operators.CompareString(DLLMajor, "1", false) == 0 & Operators.CompareString(intINIF, "0", false) == 0))
 			{
 				ChkGetLOG.Checked = false;
 			}
