@@ -9,7 +9,7 @@ Partial Friend Class Form1
 #Region "Send Binary Command Request And Response"
 	Private Sub SendBinaryCommandRR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SendBinaryCommandRR.Click
 		
-		Dim pDataSend As IntPtr
+		Dim pDataRcv As IntPtr
 		
 		Dim totalPack As Short
 		
@@ -72,8 +72,8 @@ Partial Friend Class Form1
 			
 			' This gives 4096 unmanaged bytes for the reply, whatever value is typed into
 			' sbcResDataLen.
-			pDataSend = Marshal.AllocHGlobal(4096)
-			CallCrwFunction(New CrwSendBinaryCommandRRFunction(CShort(Val(sbcPortNo.Text)), CInt(Val(sbclTimeOut.Text)), CShort(Val(sbcRetryCount.Text)), CShort(Val(sbcDSRCheck.Text)), CShort(Val(sbcCTSCheck.Text)), sbcSendBytes, totalPack, CInt(Val(sbcpTimeOut.Text)), pDataSend, CShort(Val(sbcResDataLen.Text)), lRes, AddressOf crwSendBinaryCommandRRResultInvoker))
+			pDataRcv = Marshal.AllocHGlobal(4096)
+			CallCrwFunction(New CrwSendBinaryCommandRRFunction(CShort(Val(sbcPortNo.Text)), CInt(Val(sbclTimeOut.Text)), CShort(Val(sbcRetryCount.Text)), CShort(Val(sbcDSRCheck.Text)), CShort(Val(sbcCTSCheck.Text)), sbcSendBytes, totalPack, CInt(Val(sbcpTimeOut.Text)), pDataRcv, CShort(Val(sbcResDataLen.Text)), lRes, AddressOf crwSendBinaryCommandRRResultInvoker))
 			
 		Catch ex As Exception
 			BaseLib.ExceptionCatch(ex)
