@@ -46,9 +46,7 @@ namespace PCRW32_VB2005
 			}
 			catch (Exception exc)
 			{
-				ProjectData.SetProjectError(exc);
 				BaseLib.ExceptionCatch(exc);
-				ProjectData.ClearProjectError();
 			}
 			finally
 			{
@@ -189,9 +187,7 @@ namespace PCRW32_VB2005
 			}
 			catch (Exception exc)
 			{
-				ProjectData.SetProjectError(exc);
 				BaseLib.ExceptionCatch(exc);
-				ProjectData.ClearProjectError();
 			}
 			finally
 			{
@@ -622,7 +618,7 @@ namespace PCRW32_VB2005
 		
 		private void OpSendDataBCC_CheckedChanged(object eventSender, System.EventArgs eventArgs)
 		{
-			if (Conversions.ToBoolean(NewLateBinding.LateGet(eventSender, null, "Checked", new object[]{}, null, null, null)))
+			if (((RadioButton) eventSender).Checked)
 			{
 				short Index = OpSendDataBCC.GetIndex((RadioButton) eventSender);
 				
