@@ -77,8 +77,6 @@ namespace PCRW32_VB2005
 			{
 				SendFlag = 0;
 			}
-			object charPos = default;
-			object loopState = default;
 			short cnt = default;
 			byte[] comSendData;
 			short ret1;
@@ -94,16 +92,12 @@ namespace PCRW32_VB2005
 					cnt = Convert.ToInt16(Math.Round(Strings.Len(sbdqSendData.Text) / 2.0d));
 					comSendData = new byte[cnt + 1];
 					short dataCnt = 0;
-					if (ObjectFlowControl.ForLoopControl.ForLoopInitObj(charPos, 1, Strings.Len(sbdqSendData.Text), 2, ref loopState, ref charPos))
+					for (int charPos = 1; charPos <= Strings.Len(sbdqSendData.Text); charPos += 2)
 					{
-						do
-						{
-							string hexPair = Strings.Mid(sbdqSendData.Text, Conversions.ToInteger(charPos), 2);
-							byte dataTo = Conversions.ToByte("&H" + hexPair);
-							comSendData[dataCnt] = dataTo;
-							dataCnt = (short) (dataCnt + 1);
-						}
-						while (ObjectFlowControl.ForLoopControl.ForNextCheckObj(charPos, loopState, ref charPos));
+						string hexPair = Strings.Mid(sbdqSendData.Text, charPos, 2);
+						byte dataTo = Conversions.ToByte("&H" + hexPair);
+						comSendData[dataCnt] = dataTo;
+						dataCnt = (short) (dataCnt + 1);
 					}
 				}
 				else
