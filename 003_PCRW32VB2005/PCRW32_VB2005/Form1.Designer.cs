@@ -1,8 +1,3 @@
-#pragma warning disable 0169
-#pragma warning disable 0414
-#pragma warning disable 8602
-#pragma warning disable 8625
-
 using System;
 using System.Drawing;
 using Microsoft.VisualBasic.CompilerServices;
