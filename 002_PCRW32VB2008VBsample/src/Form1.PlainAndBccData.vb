@@ -116,17 +116,17 @@ Partial Friend Class Form1
     End Sub
 
     Public Sub crwSendDataQRResultInvoker(ByVal crwFunction As CrwFunction)
-        Dim settings As CrwSendDataQRFunction = DirectCast(crwFunction, CrwSendDataQRFunction)
+        Dim crwTypedFunction As CrwSendDataQRFunction = DirectCast(crwFunction, CrwSendDataQRFunction)
         ' BeginInvoke queues the handler on the form's UI thread, so it may touch controls
         ' whatever thread calls this invoker. The same buffer pointer goes along so the handler
         ' can free it.
-        BeginInvoke(New CrwSendDataQRResultHandler(AddressOf crwSendDataQRResult), settings._ret, settings._lpData)
+        BeginInvoke(New CrwSendDataQRResultHandler(AddressOf crwSendDataQRResult), crwTypedFunction._ret, crwTypedFunction._lpData)
     End Sub
 
     Public Sub ReceiveData_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ReceiveData.Click
         ' The result handler converts and then frees whatever pointer comes back in _bpResDATA
         ' with Marshal.FreeBSTR.
-        Dim guard As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+        Dim bpResDATA_BSTR As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
         Dim bp As String
 
         SendFlag = 0
@@ -143,7 +143,7 @@ Partial Friend Class Form1
         iDSRCheck = Val(rdDSRCheck.Text)
 
         ReceiveData.Enabled = False
-        CallCrwFunction(New CrwReceiveDataFunction(iPortNo, iDSRCheck, guard, iDataLength, AddressOf crwReceiveDataResultInvoker))
+        CallCrwFunction(New CrwReceiveDataFunction(iPortNo, iDSRCheck, bpResDATA_BSTR, iDataLength, AddressOf crwReceiveDataResultInvoker))
         ReceiveData.Enabled = True
 
 
@@ -187,13 +187,13 @@ Partial Friend Class Form1
     End Sub
 
     Public Sub crwReceiveDataResultInvoker(ByVal crwFunction As CrwFunction)
-        Dim settings As CrwReceiveDataFunction = DirectCast(crwFunction, CrwReceiveDataFunction)
-        BeginInvoke(New CrwReceiveDataResultHandler(AddressOf crwReceiveDataResult), settings._ret, settings._bpResDATA, settings._iDataLength)
+        Dim crwTypedFunction As CrwReceiveDataFunction = DirectCast(crwFunction, CrwReceiveDataFunction)
+        BeginInvoke(New CrwReceiveDataResultHandler(AddressOf crwReceiveDataResult), crwTypedFunction._ret, crwTypedFunction._bpResDATA, crwTypedFunction._iDataLength)
     End Sub
 
     Private Sub SendDataRR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SendDataRR.Click
         ' Response buffer for the driver; crwSendDataRRResult frees it with FreeBSTR.
-        Dim guard As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+        Dim bpResDATA_BSTR As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
         Dim iPortNo As Short, iTimeOut As Integer, iDSRCheck As Short
         Dim iRetryCount As Short
         Dim bpSendDATA As String
@@ -224,7 +224,7 @@ Partial Friend Class Form1
         SendDataRR.Enabled = False
         ' Both the send buffer and the response buffer pass into the function object.
         ' crwSendDataRRResult frees both.
-        CallCrwFunction(New CrwSendDataRRFunction(iPortNo, iRetryCount, iTimeOut, iDSRCheck, UnmanagedBuff, piDataLength, guard, iRespDataLength, AddressOf crwSendDataRRResultInvoker))
+        CallCrwFunction(New CrwSendDataRRFunction(iPortNo, iRetryCount, iTimeOut, iDSRCheck, UnmanagedBuff, piDataLength, bpResDATA_BSTR, iRespDataLength, AddressOf crwSendDataRRResultInvoker))
         SendDataRR.Enabled = True
         SendDataRR.Select()
 
@@ -252,8 +252,8 @@ Partial Friend Class Form1
     End Sub
 
     Public Sub crwSendDataRRResultInvoker(ByVal crwFunction As CrwFunction)
-        Dim settings As CrwSendDataRRFunction = DirectCast(crwFunction, CrwSendDataRRFunction)
-        BeginInvoke(New CrwSendDataRRResultHandler(AddressOf crwSendDataRRResult), settings._ret, settings._lpData, settings._bpResDATA, settings._piDataLength)
+        Dim crwTypedFunction As CrwSendDataRRFunction = DirectCast(crwFunction, CrwSendDataRRFunction)
+        BeginInvoke(New CrwSendDataRRResultHandler(AddressOf crwSendDataRRResult), crwTypedFunction._ret, crwTypedFunction._lpData, crwTypedFunction._bpResDATA, crwTypedFunction._piDataLength)
     End Sub
 
     Private Sub SendDataBCC_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SendDataBCC.Click
@@ -359,13 +359,13 @@ Partial Friend Class Form1
     End Sub
 
     Public Sub crwSendDataBCCResultInvoker(ByVal crwFunction As CrwFunction)
-        Dim settings As CrwSendDataBCCFunction = DirectCast(crwFunction, CrwSendDataBCCFunction)
-        BeginInvoke(New CrwSendDataBCCResultHandler(AddressOf crwSendDataBCCResult), settings._ret, settings._lpData, settings._iPortNo)
+        Dim crwTypedFunction As CrwSendDataBCCFunction = DirectCast(crwFunction, CrwSendDataBCCFunction)
+        BeginInvoke(New CrwSendDataBCCResultHandler(AddressOf crwSendDataBCCResult), crwTypedFunction._ret, crwTypedFunction._lpData, crwTypedFunction._iPortNo)
     End Sub
 
     Public Sub ReceiveDataBCC_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ReceiveDataBCC.Click
         ' Freed with FreeBSTR in crwReceiveDataBCCResult after its text is read.
-        Dim guard As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
+        Dim bpResDATA_BSTR As IntPtr = ConvertStringToAnsiBSTR(String.Empty)
         Dim bpResDATA As String
         Dim iPortNo As Short, iACKResponse As Short, iTimeOut As Integer, iDSRCheck As Short
         Dim iDatalength As Short
@@ -383,7 +383,7 @@ Partial Friend Class Form1
         iDSRCheck = Val(rdbccDSRCheck.Text)
 
         ReceiveDataBCC.Enabled = False
-        CallCrwFunction(New CrwReceiveDataBCCFunction(iPortNo, iACKResponse, iTimeOut, iDSRCheck, guard, iDatalength, AddressOf crwReceiveDataBCCResultInvoker))
+        CallCrwFunction(New CrwReceiveDataBCCFunction(iPortNo, iACKResponse, iTimeOut, iDSRCheck, bpResDATA_BSTR, iDatalength, AddressOf crwReceiveDataBCCResultInvoker))
         ReceiveDataBCC.Enabled = True
         ReceiveDataBCC.Select()
     End Sub
@@ -401,8 +401,8 @@ Partial Friend Class Form1
     End Sub
 
     Public Sub crwReceiveDataBCCResultInvoker(ByVal crwFunction As CrwFunction)
-        Dim settings As CrwReceiveDataBCCFunction = DirectCast(crwFunction, CrwReceiveDataBCCFunction)
-        BeginInvoke(New CrwReceiveDataBCCResultHandler(AddressOf crwReceiveDataBCCResult), settings._ret, settings._bpResDATA, settings._piDataLength)
+        Dim crwTypedFunction As CrwReceiveDataBCCFunction = DirectCast(crwFunction, CrwReceiveDataBCCFunction)
+        BeginInvoke(New CrwReceiveDataBCCResultHandler(AddressOf crwReceiveDataBCCResult), crwTypedFunction._ret, crwTypedFunction._bpResDATA, crwTypedFunction._piDataLength)
     End Sub
 
     Public Sub ReceiveDataBCCHF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ReceiveDataBCCHF.Click
@@ -574,8 +574,8 @@ Partial Friend Class Form1
     End Sub
 
     Public Sub crwReceiveDataBCCHFResultInvoker(ByVal crwFunction As CrwFunction)
-        Dim settings As CrwReceiveDataBCCHFFunction = DirectCast(crwFunction, CrwReceiveDataBCCHFFunction)
-        BeginInvoke(New CrwReceiveDataBCCHFResultHandler(AddressOf crwReceiveDataBCCHFResult), settings._ret, settings._iACKJudge, settings._bpResReserveF, settings._bpResRespF, settings._bpResStatF, settings._bpResReserveS, settings._bpResRespS, settings._bpResStatS, settings._bpResDATA, settings._piDataLength)
+        Dim crwTypedFunction As CrwReceiveDataBCCHFFunction = DirectCast(crwFunction, CrwReceiveDataBCCHFFunction)
+        BeginInvoke(New CrwReceiveDataBCCHFResultHandler(AddressOf crwReceiveDataBCCHFResult), crwTypedFunction._ret, crwTypedFunction._iACKJudge, crwTypedFunction._bpResReserveF, crwTypedFunction._bpResRespF, crwTypedFunction._bpResStatF, crwTypedFunction._bpResReserveS, crwTypedFunction._bpResRespS, crwTypedFunction._bpResStatS, crwTypedFunction._bpResDATA, crwTypedFunction._piDataLength)
     End Sub
 
     Public Sub ComRXBufferClear_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ComRXBufferClear.Click
@@ -639,8 +639,8 @@ Partial Friend Class Form1
     End Sub
 
     Public Sub crwComRXBufferClearResultInvoker(ByVal crwFunction As CrwFunction)
-        Dim settings As CrwComRXBufferClearFunction = DirectCast(crwFunction, CrwComRXBufferClearFunction)
-        BeginInvoke(New CrwComRXBufferClearResultHandler(AddressOf crwComRXBufferClearResult), settings._ret)
+        Dim crwTypedFunction As CrwComRXBufferClearFunction = DirectCast(crwFunction, CrwComRXBufferClearFunction)
+        BeginInvoke(New CrwComRXBufferClearResultHandler(AddressOf crwComRXBufferClearResult), crwTypedFunction._ret)
     End Sub
 
 
