@@ -1,685 +1,331 @@
 using System;
 using System.Drawing;
-using Microsoft.VisualBasic.CompilerServices;
-using Microsoft.VisualBasic;
-using System.Diagnostics;
-using System.Runtime.InteropServices;
 using System.Windows.Forms;
+using Microsoft.VisualBasic.Compatibility.VB6;
 
 namespace PCRW32_VB2005
 {
-	[DesignerGenerated()]
-	internal partial class Form1 : System.Windows.Forms.Form
+	internal partial class Form1
 	{
-		public void ReceiveBinaryReport_Click(object eventSender, System.EventArgs eventArgs)
+		public Form1()
 		{
-			short ComDataLenRes = default;
-			IntPtr HData = default;
-			short retVal = default;
-			SendFlag = 0;
-			rbrResData.Text = "";
-			rbrDataLenRes.Text = "";
-			short i;
-			byte[] comData;
-			string result = "";
-			RetMsgInitialize();
-			if (Conversion.Val(rbrResDataLen.Text) != 0)
-			{
-				comData = new byte[Convert.ToInt16(Convert.ToInt16(Math.Round(Conversion.Val(rbrResDataLen.Text))) + 1)];
-			}
-			else
-			{
-				comData = new byte[2];
-			}
-			ReceiveBinaryReport.Enabled = false;
-			try
-			{
-				HData = Marshal.AllocHGlobal(Math.Max(4096, (int) Math.Round(Conversion.Val(rbrResDataLen.Text))));
-				retVal = crwReceiveBinaryReport(Convert.ToInt16(Math.Round(Conversion.Val(rbrPortNo.Text))), (int) Math.Round(Conversion.Val(rbrTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbrRetryCount.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrDSRCheck.Text))), Convert.ToInt16(Math.Round(Conversion.Val(rbrCTSCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbrResDataLen.Text))), ref ComDataLenRes);
-				comData = new byte[ComDataLenRes];
-				Marshal.Copy(HData, comData, 0, ComDataLenRes);
-			}
-			catch (Exception exc)
-			{
-				BaseLib.ExceptionCatch(exc);
-			}
-			finally
-			{
-				Marshal.FreeHGlobal(HData);
-			}
-			ReceiveBinaryReport.Enabled = true;
-			for (i = 0; i <= ComDataLenRes - 1; i++)
-			{
-				result = result + Strings.Right("0" + Conversion.Hex(comData[i]), 2);
-			}
-
-			rbrResData.Text = result;
-			ToolTip1.SetToolTip(rbrResData, result);
-			rbrDataLenRes.Text = Conversions.ToString(ComDataLenRes);
-			string resText = ReceiveBinaryReport.Text;
-			DisplayResult(retVal, ref resText);
-			ReceiveBinaryReport.Text = resText;
+			InitializeComponent();
 		}
 
-		private void SendBinaryDataQR_Click(object eventSender, System.EventArgs eventArgs)
+		protected override void Dispose(bool Disposing)
 		{
-			RetMsgInitialize();
-			if (CheckUHF.CheckState == System.Windows.Forms.CheckState.Checked)
+			if (Disposing && components != null)
 			{
-				SendFlag = 2;
+				components.Dispose();
 			}
-			else
-			{
-				SendFlag = 0;
-			}
-			short cnt = default;
-			byte[] comSendData;
-			short ret1;
-			if (Strings.Len(sbdqSendData.Text) % 2 != 0)
-			{
-				Interaction.MsgBox("偶数ではありません");
-			}
-			else
-			{
-				RetVal.Text = "";
-				if (Operators.CompareString(sbdqSendData.Text, "", false) != 0)
-				{
-					cnt = Convert.ToInt16(Math.Round(Strings.Len(sbdqSendData.Text) / 2.0d));
-					comSendData = new byte[cnt + 1];
-					short dataCnt = 0;
-					for (int charPos = 1; charPos <= Strings.Len(sbdqSendData.Text); charPos += 2)
-					{
-						string hexPair = Strings.Mid(sbdqSendData.Text, charPos, 2);
-						byte dataTo = Conversions.ToByte("&H" + hexPair);
-						comSendData[dataCnt] = dataTo;
-						dataCnt = (short) (dataCnt + 1);
-					}
-				}
-				else
-				{
-					comSendData = new byte[2];
-				}
-				SendBinaryDataQR.Enabled = false;
-				ret1 = crwSendBinaryDataQR(Convert.ToInt16(Math.Round(Conversion.Val(sbdqPortNo.Text))), (int) Math.Round(Conversion.Val(sbdqTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(sbdqDSRCheck.Text))), Convert.ToInt16(Math.Round(Conversion.Val(sbdqCTSCheck.Text))), comSendData, cnt);
-				SendBinaryDataQR.Enabled = true;
-				string resText = SendBinaryDataQR.Text;
-				DisplayResult(ret1, ref resText);
-				SendBinaryDataQR.Text = resText;
-				if (ret1 == 0)
-				{
-					if (OpSendBinaryDataQR[1].Checked)
-					{
-						ReceiveBinaryData.Enabled = false;
-						if (Conversion.Val(TxtTimeSendBinaryDataQR.Text) != 0)
-						{
-							PauseTimems = (float) (Conversion.Val(TxtTimeSendBinaryDataQR.Text) / 1000.0d);
-							Pause(ref PauseTimems);
-						}
-						ReceiveBinaryData_Click(ReceiveBinaryData, new System.EventArgs());
-						ReceiveBinaryData.Enabled = true;
-						
-					}
-					else if (OpSendBinaryDataQR[2].Checked)
-					{
-						SSTab1.SelectedIndex = 4;
-						SetCommEventProc.Enabled = false;
-						cepCheckAll.CheckState = System.Windows.Forms.CheckState.Unchecked;
-						cepCheck[0].CheckState = System.Windows.Forms.CheckState.Checked;
-						cepCheck[2].CheckState = System.Windows.Forms.CheckState.Checked;
-						cepCheck[3].CheckState = System.Windows.Forms.CheckState.Checked;
-						cepCheck[4].CheckState = System.Windows.Forms.CheckState.Checked;
-						cepCheck[6].CheckState = System.Windows.Forms.CheckState.Checked;
-						cepCheck[8].CheckState = System.Windows.Forms.CheckState.Checked;
-						cepEntry.Checked = true;
-						OpEVT_RXCHAR_Return[3].Checked = true;
-						
-						if (Conversion.Val(TxtTimeSendBinaryDataQR.Text) != 0)
-						{
-							PauseTimems = (float) (Conversion.Val(TxtTimeSendBinaryDataQR.Text) / 1000.0d);
-							Pause(ref PauseTimems);
-						}
-						SetCommEventProc_Click(SetCommEventProc, new System.EventArgs());
-						SetCommEventProc.Enabled = true;
-						
-					}
-				}
-			}
-		}
-		
-		public void ReceiveBinaryData_Click(object eventSender, System.EventArgs eventArgs)
-		{
-			short ComDataLenRes = default;
-			IntPtr HData = default;
-			short retVal = default;
-			SendFlag = 0;
-			short i;
-			rbdResData.Text = "";
-			rbdDataLenRes.Text = "";
-			byte[] comData;
-			string result = "";
-			RetMsgInitialize();
-			if (Conversion.Val(rbdResDataLen.Text) != 0)
-			{
-				comData = new byte[Convert.ToInt16(Convert.ToInt16(Math.Round(Conversion.Val(rbdResDataLen.Text))) + 1)];
-			}
-			else
-			{
-				comData = new byte[2];
-			}
-			ReceiveBinaryData.Enabled = false;
-			try
-			{
-				HData = Marshal.AllocHGlobal(Math.Max(4096, (int) Math.Round(Conversion.Val(rbdResDataLen.Text))));
-				retVal = crwReceiveBinaryData(Convert.ToInt16(Math.Round(Conversion.Val(rbdPortNo.Text))), (int) Math.Round(Conversion.Val(rbdTimeOut.Text)), Convert.ToInt16(Math.Round(Conversion.Val(rbdDSRCheck.Text))), HData, Convert.ToInt16(Math.Round(Conversion.Val(rbdResDataLen.Text))), ref ComDataLenRes);
-				comData = new byte[ComDataLenRes];
-				Marshal.Copy(HData, comData, 0, ComDataLenRes);
-			}
-			catch (Exception exc)
-			{
-				BaseLib.ExceptionCatch(exc);
-			}
-			finally
-			{
-				Marshal.FreeHGlobal(HData);
-			}
-			ReceiveBinaryData.Enabled = true;
-			for (i = 0; i <= ComDataLenRes - 1; i++)
-			{
-				result = result + Strings.Right("0" + Conversion.Hex(comData[i]), 2);
-			}
-
-			rbdResData.Text = result;
-			ToolTip1.SetToolTip(rbdResData, result);
-			rbdDataLenRes.Text = Conversions.ToString(ComDataLenRes);
-			string resText = ReceiveBinaryData.Text;
-			DisplayResult(retVal, ref resText);
-			ReceiveBinaryData.Text = resText;
+			base.Dispose(Disposing);
 		}
 
-		private void ComDSRCTSsw_Click(System.Object sender, System.EventArgs e)
-		{
-			short retVal;
-			short ctsSwitch = 0, dsrSwitch = 0;
+		private System.ComponentModel.IContainer components;
+		internal ToolTip ToolTip1;
+		internal TabControl SSTab1;
+		internal TextBox RetVal;
+		internal CheckBox ChkGetLOG;
+		internal ComboBox opPortNo, opBaudRate, opDataBit, opParity, cpPortNo;
+		internal Button OpenPort, ComDSRCTSsw;
+		internal CheckBox ChDSRsw, ChCTSsw;
+		internal ComboBox scrPortNo, scPortNo, rrPortNo, sdPortNo, rdPortNo, sbcPortNo, sbdPortNo;
+		internal TextBox scrDSRCheck, scDSRCheck, rrDSRCheck, sdDSRCheck, sdData, DSRCheck, sbcDSRCheck, sbcCTSCheck, sbdDSRCheck, sbdCTSCheck;
+		internal ComboBox rbrPortNo;
+		internal TextBox rbrTimeOut, rbrRetryCount, rbrDSRCheck, rbrCTSCheck, rbrResData, rbrResDataLen, rbrDataLenRes;
+		internal Button ReceiveBinaryReport;
+		internal ComboBox sbdqPortNo;
+		internal TextBox sbdqTimeOut, sbdqDSRCheck, sbdqCTSCheck, sbdqSendData, sbdqSendDataLen, TxtTimeSendBinaryDataQR;
+		internal CheckBox CheckUHF;
+		internal Button SendBinaryDataQR;
+		internal RadioButtonArray OpSendBinaryDataQR;
+		internal ComboBox rbdPortNo;
+		internal TextBox rbdTimeOut, rbdDSRCheck, rbdResData, rbdResDataLen, rbdDataLenRes;
+		internal Button ReceiveBinaryData;
+		internal ComboBox repPortNo, rbepPortNo, cepPortNo;
+		internal TextBox repRecMode, repTimeOut, rbepTimeOut;
+		internal RadioButton repEntry, repCancel, rbepEntry, rbepCancel, cepEntry, cepCancel;
+		internal CheckBox repCheckAll, rbepCheckALL, cepCheckAll;
+		internal CheckBoxArray repCheck, rbepCheck, cepCheck;
+		internal Button SetResponseEventProc, SetReceiveBinaryEventProc, SetCommEventProc;
+		internal GroupBox FrmEVT_RXCHAR_Return;
+		internal RadioButtonArray OpEVT_RXCHAR_Return;
+		internal ComboBox sdrrPortNo, sdbccPortNo, rdbccPortNo, rdbcchfPortNo, crxbcPortNo;
+		internal TextBox sdrrDSRCheck, sdbccACKCount, sdbccDSRCheck, rdbccDSRCheck;
+		internal CheckBox ChkSendDataBCC;
+		internal RadioButtonArray OpSendDataBCC;
+		internal TextBox rdbcchfiACKJudge, rdbcchfDSRCheck, rdbcchfResReserveF, rdbcchfResRespF, rdbcchfResStatF, rdbcchfResReserveS, rdbcchfResRespS, rdbcchfResStatS, rdbcchfResData, rdbcchfResDataLen;
 
-			RetVal.Text = "";
-			short intPortNo = Convert.ToInt16(Math.Round(Conversion.Val(cpPortNo.Text)));
+		private void InitializeComponent()
+		{
+			components = new System.ComponentModel.Container();
+			ToolTip1 = new ToolTip(components);
+			OpSendBinaryDataQR = new RadioButtonArray(components);
+			OpEVT_RXCHAR_Return = new RadioButtonArray(components);
+			OpSendDataBCC = new RadioButtonArray(components);
+			repCheck = new CheckBoxArray(components);
+			rbepCheck = new CheckBoxArray(components);
+			cepCheck = new CheckBoxArray(components);
+			SuspendLayout();
 
-			if (ChDSRsw.Checked)
-			{
-				dsrSwitch = 1;
-			}
-			else if (ChDSRsw.Checked == false)
-			{
-				dsrSwitch = 0;
-			}
+			GroupBox frame = Frame(this, "crwOpenPort", 8, 4, 440, 68);
+			opPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			opBaudRate = Put(new ComboBox(), frame, "BaudRate", 70, 16, 75);
+			opBaudRate.Items.AddRange(new object[] {"2400", "4800", "9600", "19200", "38400", "57600", "115200"});
+			opDataBit = Put(new ComboBox(), frame, "DataBit", 152, 16, 45);
+			opDataBit.Items.AddRange(new object[] {"7", "8"});
+			opParity = Put(new ComboBox(), frame, "Parity", 204, 16, 110);
+			opParity.Items.AddRange(new object[] {"N：ﾊﾟﾘﾃｨなし", "E：偶数", "O：奇数"});
+			OpenPort = Put(new Button(), frame, null, 324, 30, 106);
+			OpenPort.Text = "crwOpenPort";
+			frame = Frame(this, "crwComDSRCTSsw", 456, 4, 326, 68);
+			cpPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			ChDSRsw = Put(new CheckBox(), frame, null, 72, 14, 80);
+			ChDSRsw.Text = "DSR ON";
+			ChDSRsw.Checked = true;
+			ChCTSsw = Put(new CheckBox(), frame, null, 72, 38, 80);
+			ChCTSsw.Text = "CTS ON";
+			ChCTSsw.Checked = true;
+			ComDSRCTSsw = Put(new Button(), frame, null, 160, 30, 156);
+			ComDSRCTSsw.Text = "crwComDSRCTSsw";
+			ChkGetLOG = Put(new CheckBox(), this, null, 8, 76, 100);
+			ChkGetLOG.Text = "Get LOG";
+			SSTab1 = Put(new TabControl(), this, null, 8, 100, 774);
+			SSTab1.Height = 490;
+			Put(new Label(), this, null, 8, 600, 80).Text = "ReturnValue";
+			RetVal = Put(new TextBox(), this, null, 90, 596, 692);
+			RetVal.ReadOnly = true;
 
-			if (ChCTSsw.Checked)
-			{
-				ctsSwitch = 1;
-			}
-			else if (ChCTSsw.Checked == false)
-			{
-				ctsSwitch = 0;
-			}
-			retVal = crwComDSRCTSsw(intPortNo, dsrSwitch, ctsSwitch);
-			if (retVal == 0)
-			{
-				scrDSRCheck.Text = dsrSwitch.ToString();
-				scDSRCheck.Text = dsrSwitch.ToString();
-				rrDSRCheck.Text = dsrSwitch.ToString();
-				sdDSRCheck.Text = dsrSwitch.ToString();
-				DSRCheck.Text = dsrSwitch.ToString();
-				sbcDSRCheck.Text = dsrSwitch.ToString();
-				sbcCTSCheck.Text = ctsSwitch.ToString();
-				sbdDSRCheck.Text = dsrSwitch.ToString();
-				sbdCTSCheck.Text = ctsSwitch.ToString();
-				rbrDSRCheck.Text = dsrSwitch.ToString();
-				rbrCTSCheck.Text = ctsSwitch.ToString();
-				sbdqDSRCheck.Text = dsrSwitch.ToString();
-				sbdqCTSCheck.Text = ctsSwitch.ToString();
-				rbdDSRCheck.Text = dsrSwitch.ToString();
-				sdrrDSRCheck.Text = dsrSwitch.ToString();
-				sdbccDSRCheck.Text = dsrSwitch.ToString();
-				rdbccDSRCheck.Text = dsrSwitch.ToString();
-				rdbcchfDSRCheck.Text = dsrSwitch.ToString();
-			}
-			string funcName = "crwComDSRCTSsw";
-			DisplayResult(retVal, ref funcName);
+			TabPage page = Page("Polling Func(1)");
+			frame = Frame(page, "crwSendCommandRR", 8, 8, 740, 64);
+			scrPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			scrDSRCheck = Box(frame, "DSRCheck", 70, 16, 60, "1");
+			frame = Frame(page, "crwSendCommand", 8, 80, 740, 64);
+			scPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			scDSRCheck = Box(frame, "DSRCheck", 70, 16, 60, "1");
+			frame = Frame(page, "crwReceiveResponse", 8, 152, 740, 64);
+			rrPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			rrDSRCheck = Box(frame, "DSRCheck", 70, 16, 60, "1");
+
+			page = Page("Normal Func(2)");
+			frame = Frame(page, "crwSendDataWR / crwSendDataQR", 8, 8, 740, 64);
+			sdPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			sdDSRCheck = Box(frame, "DSRCheck", 70, 16, 60, "1");
+			sdData = Box(frame, "Data", 136, 16, 400, "");
+			frame = Frame(page, "crwReceiveData", 8, 80, 740, 64);
+			rdPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			DSRCheck = Box(frame, "DSRCheck", 70, 16, 60, "1");
+
+			page = Page("UHF Binary Func(1)");
+			frame = Frame(page, "crwSendBinaryCommandRR", 8, 8, 740, 64);
+			sbcPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			sbcDSRCheck = Box(frame, "DSRCheck", 70, 16, 60, "1");
+			sbcCTSCheck = Box(frame, "CTSCheck", 136, 16, 60, "1");
+			frame = Frame(page, "crwSendBinaryData", 8, 80, 740, 64);
+			sbdPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			sbdDSRCheck = Box(frame, "DSRCheck", 70, 16, 60, "1");
+			sbdCTSCheck = Box(frame, "CTSCheck", 136, 16, 60, "1");
+			frame = Frame(page, "crwReceiveBinaryReport", 8, 152, 740, 110);
+			rbrPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			rbrTimeOut = Box(frame, "lTimeOut", 70, 16, 60, "3000");
+			rbrRetryCount = Box(frame, "RetryCount", 136, 16, 60, "3");
+			rbrDSRCheck = Box(frame, "DSRCheck", 202, 16, 60, "1");
+			rbrCTSCheck = Box(frame, "CTSCheck", 268, 16, 60, "1");
+			ReceiveBinaryReport = Put(new Button(), frame, null, 340, 30, 190);
+			ReceiveBinaryReport.Text = "crwReceiveBinaryReport";
+			rbrResData = Box(frame, "ResData", 8, 60, 560, "");
+			rbrResDataLen = Box(frame, "ResDataLen", 574, 60, 70, "1024");
+			rbrDataLenRes = Box(frame, "DataLenRes", 650, 60, 70, "");
+
+			page = Page("Binary Func(2)");
+			frame = Frame(page, "crwSendBinaryDataQR", 8, 8, 740, 160);
+			sbdqPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			sbdqTimeOut = Box(frame, "TimeOut", 70, 16, 60, "3000");
+			sbdqDSRCheck = Box(frame, "DSRCheck", 136, 16, 60, "1");
+			sbdqCTSCheck = Box(frame, "CTSCheck", 202, 16, 60, "1");
+			CheckUHF = Put(new CheckBox(), frame, null, 272, 32, 110);
+			CheckUHF.Text = "UHF Command";
+			CheckUHF.Checked = true;
+			SendBinaryDataQR = Put(new Button(), frame, null, 390, 30, 190);
+			SendBinaryDataQR.Text = "crwSendBinaryDataQR";
+			sbdqSendData = Box(frame, "SendData", 8, 60, 630, "1602AAAA55555A0053204854303000000000030000000000000000000000000001003200000002000102000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000080016030F");
+			sbdqSendDataLen = Box(frame, "SendDataLen", 644, 60, 80, "95");
+			Options(OpSendBinaryDataQR, frame, 8, 126, 170, 0, "Non", "crwReceiveBinaryData", "crwSetCommEventProc");
+			TxtTimeSendBinaryDataQR = Box(frame, "Wait(ms)", 530, 110, 60, "0");
+			frame = Frame(page, "crwReceiveBinaryData", 8, 176, 740, 110);
+			rbdPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			rbdTimeOut = Box(frame, "TimeOut", 70, 16, 60, "3000");
+			rbdDSRCheck = Box(frame, "DSRCheck", 136, 16, 60, "1");
+			ReceiveBinaryData = Put(new Button(), frame, null, 210, 30, 190);
+			ReceiveBinaryData.Text = "crwReceiveBinaryData";
+			rbdResData = Box(frame, "ResData", 8, 60, 560, "");
+			rbdResDataLen = Box(frame, "ResDataLen", 574, 60, 70, "1024");
+			rbdDataLenRes = Box(frame, "DataLenRes", 650, 60, 70, "");
+
+			page = Page("Callback Func");
+			frame = Frame(page, "crwSetResponseEventProc", 8, 8, 245, 444);
+			repPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			repRecMode = Box(frame, "RecMode", 70, 16, 50, "1");
+			repTimeOut = Box(frame, "TimeOut", 126, 16, 60, "3000");
+			repEntry = Put(new RadioButton(), frame, null, 8, 58, 100);
+			repEntry.Text = "関数登録";
+			repEntry.Checked = true;
+			repCancel = Put(new RadioButton(), frame, null, 120, 58, 100);
+			repCancel.Text = "登録解除";
+			repCheckAll = Put(new CheckBox(), frame, null, 8, 80, 200);
+			repCheckAll.Text = "All Events";
+			Checks(repCheck, frame, "0123456789", "EVT_RSP_CRW_RESPONSE", "EVT_RSP_CRW_READY", "EVT_RSP_CRW_BUSY", "EVT_RSP_CRW_ERR_RES_TIMEOUT", "EVT_RSP_CRW_ERR_CTS_TIMEOUT", "EVT_RSP_CRW_ERR_DSR", "EVT_RSP_CRW_ERR_BCC_RETRY", "EVT_RSP_CRW_ERR_COMM_WRITE", "EVT_RSP_CRW_ERR_COMM_READ", "EVT_RSP_CRW_CANCELED");
+			SetResponseEventProc = Put(new Button(), frame, null, 8, 412, 229);
+			SetResponseEventProc.Text = "crwSetResponseEventProc";
+			frame = Frame(page, "crwSetReceiveBinaryEventProc", 259, 8, 245, 444);
+			rbepPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			rbepTimeOut = Box(frame, "TimeOut", 70, 16, 60, "3000");
+			rbepEntry = Put(new RadioButton(), frame, null, 8, 58, 100);
+			rbepEntry.Text = "関数登録";
+			rbepEntry.Checked = true;
+			rbepCancel = Put(new RadioButton(), frame, null, 120, 58, 100);
+			rbepCancel.Text = "登録解除";
+			rbepCheckALL = Put(new CheckBox(), frame, null, 8, 80, 200);
+			rbepCheckALL.Text = "All Events";
+			Checks(rbepCheck, frame, "01234567", "EVT_BIN_CRW_RESPONSE", "EVT_BIN_CRW_ERR_RES_TIMEOUT", "EVT_BIN_CRW_ERR_CTS_TIMEOUT", "EVT_BIN_CRW_ERR_DSR", "EVT_BIN_CRW_ERR_BCC_RETRY", "EVT_BIN_CRW_ERR_COMM_WRITE", "EVT_BIN_CRW_ERR_COMM_READ", "EVT_BIN_CRW_CANCELED");
+			SetReceiveBinaryEventProc = Put(new Button(), frame, null, 8, 412, 229);
+			SetReceiveBinaryEventProc.Text = "crwSetReceiveBinaryEventProc";
+			frame = Frame(page, "crwSetCommEventProc", 510, 8, 250, 444);
+			cepPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			cepEntry = Put(new RadioButton(), frame, null, 8, 58, 100);
+			cepEntry.Text = "関数登録";
+			cepEntry.Checked = true;
+			cepCancel = Put(new RadioButton(), frame, null, 120, 58, 100);
+			cepCancel.Text = "登録解除";
+			cepCheckAll = Put(new CheckBox(), frame, null, 8, 80, 200);
+			cepCheckAll.Text = "All Events";
+			Checks(cepCheck, frame, "023468", "EVT_CRW_RXCHAR", "EVT_CRW_TXEMPTY", "EVT_CRW_ERR_FRAME", "EVT_CRW_ERR_OVERRUN", "EVT_CRW_ERR_PARITY", "EVT_CRW_CTS", "EVT_CRW_DSR", "EVT_CRW_RLSD", "EVT_CRW_BREAK", "EVT_CRW_RING");
+			FrmEVT_RXCHAR_Return = Frame(frame, "EVT_CRW_RXCHAR受信時のCall関数", 8, 284, 234, 124);
+			Options(OpEVT_RXCHAR_Return, FrmEVT_RXCHAR_Return, 8, 16, 0, 17, "Non", "crwReceiveData", "crwReceiveBinaryReport", "crwReceiveBinaryData", "crwReceiveDataBCC", "crwReceiveDataBCCHF");
+			SetCommEventProc = Put(new Button(), frame, null, 8, 412, 234);
+			SetCommEventProc.Text = "crwSetCommEventProc";
+
+			page = Page("BCC Func(3)");
+			frame = Frame(page, "crwSendDataRR", 8, 8, 740, 64);
+			sdrrPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			sdrrDSRCheck = Box(frame, "DSRCheck", 70, 16, 60, "1");
+			frame = Frame(page, "crwSendDataBCC", 8, 80, 740, 90);
+			sdbccPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			sdbccACKCount = Box(frame, "iACKCheck", 70, 16, 60, "1");
+			sdbccDSRCheck = Box(frame, "iDSRCheck", 136, 16, 60, "0");
+			ChkSendDataBCC = Put(new CheckBox(), frame, null, 204, 32, 60);
+			ChkSendDataBCC.Text = "x2";
+			Options(OpSendDataBCC, frame, 8, 62, 170, 0, "Non", "crwReceiveDataBCC", "crwReceiveDataBCCHF", "crwSetCommEventProc");
+			frame = Frame(page, "crwReceiveDataBCC", 8, 178, 740, 64);
+			rdbccPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			rdbccDSRCheck = Box(frame, "DSRCheck", 70, 16, 60, "0");
+			frame = Frame(page, "crwReceiveDataBCCHF", 8, 250, 740, 110);
+			rdbcchfPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+			rdbcchfiACKJudge = Box(frame, "ACKJudge", 70, 16, 60, "1");
+			rdbcchfDSRCheck = Box(frame, "DSRCheck", 136, 16, 60, "0");
+			rdbcchfResReserveF = Box(frame, "ReserveF", 210, 16, 60, "F");
+			rdbcchfResRespF = Box(frame, "RespF", 276, 16, 40, "00");
+			rdbcchfResStatF = Box(frame, "StatF", 322, 16, 40, "00");
+			rdbcchfResReserveS = Box(frame, "ReserveS", 380, 16, 60, "F");
+			rdbcchfResRespS = Box(frame, "RespS", 446, 16, 40, "00");
+			rdbcchfResStatS = Box(frame, "StatS", 492, 16, 40, "00");
+			rdbcchfResData = Box(frame, "ResData", 8, 60, 560, "");
+			rdbcchfResDataLen = Box(frame, "ResDataLen", 574, 60, 70, "");
+			frame = Frame(page, "crwComRXBufferClear", 8, 368, 740, 64);
+			crxbcPortNo = PortList(Put(new ComboBox(), frame, "PortNo", 8, 16, 55));
+
+			ClientSize = new Size(790, 628);
+			Load += new EventHandler(Form1_Load);
+			FormClosing += new FormClosingEventHandler(Form1_FormClosing);
+			OpenPort.Click += new EventHandler(OpenPort_Click);
+			ComDSRCTSsw.Click += new EventHandler(ComDSRCTSsw_Click);
+			ReceiveBinaryReport.Click += new EventHandler(ReceiveBinaryReport_Click);
+			SendBinaryDataQR.Click += new EventHandler(SendBinaryDataQR_Click);
+			ReceiveBinaryData.Click += new EventHandler(ReceiveBinaryData_Click);
+			SetResponseEventProc.Click += new EventHandler(SetResponseEventProc_Click);
+			SetReceiveBinaryEventProc.Click += new EventHandler(SetReceiveBinaryEventProc_Click);
+			SetCommEventProc.Click += new EventHandler(SetCommEventProc_Click);
+			sbdqSendData.TextChanged += new EventHandler(sbdqSendData_TextChanged);
+			repCheckAll.CheckStateChanged += new EventHandler(repCheckAll_CheckStateChanged);
+			rbepCheckALL.CheckStateChanged += new EventHandler(rbepCheckALL_CheckStateChanged);
+			cepCheckAll.CheckStateChanged += new EventHandler(cepCheckAll_CheckStateChanged);
+			cepCheck.CheckStateChanged += new EventHandler(cepCheck_CheckStateChanged);
+			ChkSendDataBCC.CheckStateChanged += new EventHandler(ChkSendDataBCC_CheckStateChanged);
+			OpSendDataBCC.CheckedChanged += new EventHandler(OpSendDataBCC_CheckedChanged);
+			ResumeLayout(false);
 		}
 
-		private void SetResponseEventProc_Click(object eventSender, System.EventArgs eventArgs)
+		// The layout helpers below place each control under its caption inside its frame.
+		private T Put<T>(T control, Control parent, string caption, int x, int y, int width) where T : Control
 		{
-			RetMsgInitialize();
-			int lngMask;
-			if (repCheckAll.CheckState == System.Windows.Forms.CheckState.Checked) {
-				lngMask = -1;
-			} else {
-				lngMask = 0;
-				if (repCheck[0].CheckState == System.Windows.Forms.CheckState.Checked) {
-					lngMask = checked(lngMask + 1);
-				}
-				if (repCheck[1].CheckState == System.Windows.Forms.CheckState.Checked) {
-					lngMask = checked(lngMask + 2);
-				}
-				if (repCheck[2].CheckState == System.Windows.Forms.CheckState.Checked) {
-					lngMask = checked(lngMask + 4);
-				}
-				if (repCheck[3].CheckState == System.Windows.Forms.CheckState.Checked) {
-					lngMask = checked(lngMask + 256);
-				}
-				if (repCheck[4].CheckState == System.Windows.Forms.CheckState.Checked) {
-					lngMask = checked(lngMask + 512);
-				}
-				if (repCheck[5].CheckState == System.Windows.Forms.CheckState.Checked) {
-					lngMask = checked(lngMask + 1024);
-				}
-				if (repCheck[6].CheckState == System.Windows.Forms.CheckState.Checked) {
-					lngMask = checked(lngMask + 2048);
-				}
-				if (repCheck[7].CheckState == System.Windows.Forms.CheckState.Checked) {
-					lngMask = checked(lngMask + 4096);
-				}
-				if (repCheck[8].CheckState == System.Windows.Forms.CheckState.Checked) {
-					lngMask = checked(lngMask + 8192);
-				}
-				if (repCheck[9].CheckState == System.Windows.Forms.CheckState.Checked) {
-					lngMask = checked(lngMask + 8);
-				}
-			}
-			short retVal = default;
-			if (repEntry.Checked)
+			if (caption != null)
 			{
-				SetResponseEventProc.Enabled = false;
-				ResponseEventCallBack = new ResponseEventDelegate(ResponseEvent);
-				retVal = crwSetResponseEventProc(Convert.ToInt16(Math.Round(Conversion.Val(repPortNo.Text))), (short) Math.Round(Conversion.Val(repRecMode.Text)), (int) Math.Round(Conversion.Val(repTimeOut.Text)), ResponseEventCallBack, 0, lngMask);
-				SetResponseEventProc.Enabled = true;
+				Label label = new Label();
+				label.Text = caption;
+				label.AutoSize = true;
+				label.Location = new Point(x, y);
+				parent.Controls.Add(label);
+				y += 16;
 			}
-			else if (repCancel.Checked)
-			{
-				SetResponseEventProc.Enabled = false;
-				retVal = crwSetResponseEventProc(Convert.ToInt16(Math.Round(Conversion.Val(repPortNo.Text))), (short) Math.Round(Conversion.Val(repRecMode.Text)), (int) Math.Round(Conversion.Val(repTimeOut.Text)), null, 0, lngMask);
-				SetResponseEventProc.Enabled = true;
-			}
-			string resText = SetResponseEventProc.Text;
-			DisplayResult(retVal, ref resText);
-			SetResponseEventProc.Text = resText;
+			control.Location = new Point(x, y);
+			control.Width = width;
+			parent.Controls.Add(control);
+			return control;
 		}
-		
-		private void SetReceiveBinaryEventProc_Click(object eventSender, System.EventArgs eventArgs)
-		{
-			RetMsgInitialize();
-			int lngMask;
-			if (rbepCheckALL.CheckState == System.Windows.Forms.CheckState.Checked)
-			{
-				lngMask = -1;
-			}
-			else
-			{
-				lngMask = 0;
-				if (rbepCheck[0].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 1);
-				}
-				if (rbepCheck[1].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 256);
-				}
-				if (rbepCheck[2].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 512);
-				}
-				if (rbepCheck[3].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 1024);
-				}
-				if (rbepCheck[4].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 2048);
-				}
-				if (rbepCheck[5].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 4096);
-				}
-				if (rbepCheck[6].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 8192);
-				}
-				if (rbepCheck[7].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 8);
-				}
-			}
-			short retVal = default;
-			if (rbepEntry.Checked)
-			{
-				SetReceiveBinaryEventProc.Enabled = false;
-				BinaryEventCallBack = new BinaryEventDelegate(BinaryEvent);
-				retVal = crwSetReceiveBinaryEventProc(Convert.ToInt16(Math.Round(Conversion.Val(rbepPortNo.Text))), (int) Math.Round(Conversion.Val(rbepTimeOut.Text)), BinaryEventCallBack, 0, lngMask);
-				SetReceiveBinaryEventProc.Enabled = true;
-			}
-			else if (rbepCancel.Checked)
-			{
-				SetReceiveBinaryEventProc.Enabled = false;
-				retVal = crwSetReceiveBinaryEventProc(Convert.ToInt16(Math.Round(Conversion.Val(rbepPortNo.Text))), (int) Math.Round(Conversion.Val(rbepTimeOut.Text)), null, 0, lngMask);
-				SetReceiveBinaryEventProc.Enabled = true;
-			}
-			string resText = SetReceiveBinaryEventProc.Text;
-			DisplayResult(retVal, ref resText);
-			SetReceiveBinaryEventProc.Text = resText;
-		}
-		
-		private void SetCommEventProc_Click(object eventSender, System.EventArgs eventArgs)
-		{
-			RetMsgInitialize();
-			int lngMask;
-			if (cepCheckAll.CheckState == System.Windows.Forms.CheckState.Checked)
-			{
-				lngMask = -1;
-			}
-			else
-			{
-				lngMask = 0;
-				if (cepCheck[0].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 1);
-				}
-				if (cepCheck[1].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 4);
-				}
-				if (cepCheck[2].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 256);
-				}
-				if (cepCheck[3].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 512);
-				}
-				if (cepCheck[4].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 1024);
-				}
-				if (cepCheck[5].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 4096);
-				}
-				if (cepCheck[6].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 8192);
-				}
-				if (cepCheck[7].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 16384);
-				}
-				if (cepCheck[8].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 32768);
-				}
-				if (cepCheck[9].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					lngMask = checked(lngMask + 65536);
-				}
-			}
-			short retVal = default;
-			if (cepEntry.Checked)
-			{
-				CommEventCallBack = new CommEventDelegate(CommEvent);
-				SetCommEventProc.Enabled = false;
-				retVal = crwSetCommEventProc(Convert.ToInt16(Math.Round(Conversion.Val(cepPortNo.Text))), CommEventCallBack, 0, lngMask);
-				SetCommEventProc.Enabled = true;
-			}
-			else if (cepCancel.Checked)
-			{
-				SetCommEventProc.Enabled = false;
-				retVal = crwSetCommEventProc(Convert.ToInt16(Math.Round(Conversion.Val(cepPortNo.Text))), null, 0, lngMask);
-				SetCommEventProc.Enabled = true;
-			}
-			string resText = SetCommEventProc.Text;
-			DisplayResult(retVal, ref resText);
-			SetCommEventProc.Text = resText;
-		}
-		
-		private void Form1_Load(object eventSender, System.EventArgs eventArgs)
-		{
-			FileVersionInfo dllInfo;
-			string appVersion = string.Empty;
-			string comVersion = string.Empty;
-			string intINIF = string.Empty;
-			
-			LoadFlag = true;
-			
-			dllInfo = FileVersionInfo.GetVersionInfo(@".\PCardRW32.dll");
-			
-			INIFName = System.Windows.Forms.Application.StartupPath + "\\" + "PCardRW32.ini";
-			appVersion = System.Windows.Forms.Application.ProductVersion;
-			
-			comVersion = comVersion + dllInfo.FileVersion;
 
-			DLLMajor = DLLMajor + Conversions.ToString(dllInfo.ProductMajorPart);
-			
-			this.Text = @"PCardRW32.Dll 関数Test Program VB2005 Ver:"+ appVersion + @" [ DLL Ver:"+ comVersion + @" ]";
-			
-			if (Operators.CompareString(ReadINI("Application", "Name", INIFName), "PCardRW32DLL INI File", false) != 0)
-			{
-				CreateINI();
-			}
-			
-			intINIF = ReadINI("Log", "Logging", INIFName);
-			
-			if ((Operators.CompareString(DLLMajor, "2", false) == 0 & Operators.CompareString(intINIF, "0", false) == 0) | (Operators.CompareString(DLLMajor, "1", false) == 0 & Operators.CompareString(intINIF, "1", false) == 0))
-			{
-				ChkGetLOG.Checked = true;
-			}
-			else if ((Operators.CompareString(DLLMajor, "2", false) == 0 & Operators.CompareString(intINIF, "-1", false) == 0) | (Operators.CompareString(DLLMajor, "1", false) == 0 & Operators.CompareString(intINIF, "0", false) == 0))
-			{
-				ChkGetLOG.Checked = false;
-			}
-			
-			opPortNo.SelectedIndex = 0;
-			opBaudRate.SelectedIndex = 3;
-			opDataBit.SelectedIndex = 1;
-			opParity.SelectedIndex = 1;
-			
-			sdData.Text = "\x04\x05";
-			
-			SendFlag = 0;
-			
-			repCheckAll.CheckState = System.Windows.Forms.CheckState.Unchecked;
-			rbepCheckALL.CheckState = System.Windows.Forms.CheckState.Unchecked;
-			cepCheckAll.CheckState = System.Windows.Forms.CheckState.Unchecked;
-			
-			rdbcchfResReserveF.BackColor = SystemColors.Window;
-			rdbcchfResRespF.BackColor = SystemColors.Window;
-			rdbcchfResStatF.BackColor = SystemColors.Window;
-			
-			rdbcchfResReserveS.BackColor = SystemColors.Window;
-			rdbcchfResRespS.BackColor = SystemColors.Window;
-			rdbcchfResStatS.BackColor = SystemColors.Window;
-			
-			rdbcchfResData.BackColor = ColorTranslator.FromOle(0xE0E0E0);
-			rdbcchfResDataLen.BackColor = ColorTranslator.FromOle(0xE0E0E0);
-			
-			cpPortNo.SelectedIndex = 0;
-			scrPortNo.SelectedIndex = 0;
-			scPortNo.SelectedIndex = 0;
-			rrPortNo.SelectedIndex = 0;
-			sdPortNo.SelectedIndex = 0;
-			rdPortNo.SelectedIndex = 0;
-			sbcPortNo.SelectedIndex = 0;
-			sbdPortNo.SelectedIndex = 0;
-			rbrPortNo.SelectedIndex = 0;
-			sbdqPortNo.SelectedIndex = 0;
-			rbdPortNo.SelectedIndex = 0;
-			repPortNo.SelectedIndex = 0;
-			rbepPortNo.SelectedIndex = 0;
-			cepPortNo.SelectedIndex = 0;
-			sdrrPortNo.SelectedIndex = 0;
-			sdbccPortNo.SelectedIndex = 0;
-			rdbccPortNo.SelectedIndex = 0;
-			rdbcchfPortNo.SelectedIndex = 0;
-			crxbcPortNo.SelectedIndex = 0;
-			
-			LoadFlag = false;
-		}
-		
-		private void Form1_FormClosing(System.Object sender, System.Windows.Forms.FormClosingEventArgs e)
+		private TextBox Box(Control parent, string caption, int x, int y, int width, string text)
 		{
-			crwClosePort(Convert.ToInt16(Math.Round(Conversion.Val(cpPortNo.Text))));
+			TextBox box = Put(new TextBox(), parent, caption, x, y, width);
+			box.Text = text;
+			return box;
 		}
-		
-		private void cepCheck_CheckStateChanged(System.Object eventSender, System.EventArgs eventArgs)
+
+		private GroupBox Frame(Control parent, string text, int x, int y, int width, int height)
 		{
-			short Index = cepCheck.GetIndex((CheckBox) eventSender);
-			
-			if (cepCheck[0].CheckState == System.Windows.Forms.CheckState.Checked)
+			GroupBox frame = Put(new GroupBox(), parent, null, x, y, width);
+			frame.Text = text;
+			frame.Height = height;
+			return frame;
+		}
+
+		private TabPage Page(string text)
+		{
+			TabPage page = new TabPage(text);
+			SSTab1.TabPages.Add(page);
+			return page;
+		}
+
+		// Port lists hold the port numbers 1 to 256.
+		private ComboBox PortList(ComboBox list)
+		{
+			for (int i = 1; i <= 256; i++)
 			{
-				FrmEVT_RXCHAR_Return.Enabled = true;
-				
-				for (short intI = 0; intI <= 5; intI++)
-				{
-					OpEVT_RXCHAR_Return[intI].Enabled = true;
-				}
+				list.Items.Add(i.ToString());
 			}
-			else
+			return list;
+		}
+
+		// One check box per text, indexed from 0; the indexes listed in checkedOnes start checked.
+		private void Checks(CheckBoxArray array, Control parent, string checkedOnes, params string[] texts)
+		{
+			for (short i = 0; i < texts.Length; i++)
 			{
-				FrmEVT_RXCHAR_Return.Enabled = false;
-				
-				for (short intI = 0; intI <= 5; intI++)
-				{
-					OpEVT_RXCHAR_Return[intI].Enabled = false;
-				}
+				CheckBox box = Put(new CheckBox(), parent, null, 8, 100 + 18 * i, 230);
+				box.Text = texts[i];
+				box.Checked = checkedOnes.IndexOf(i.ToString()) >= 0;
+				array.SetIndex(box, i);
 			}
 		}
 
-		private void cepCheckAll_CheckStateChanged(System.Object eventSender, System.EventArgs eventArgs)
+		// One option per text, indexed from 0, each dx and dy from the one before; the first starts chosen.
+		private void Options(RadioButtonArray array, Control parent, int x, int y, int dx, int dy, params string[] texts)
 		{
-			if (cepCheckAll.CheckState == System.Windows.Forms.CheckState.Checked)
+			for (short i = 0; i < texts.Length; i++)
 			{
-				for (short i = 0; i <= 9; i++)
-				{
-					cepCheck[i].Enabled = false;
-				}
-
-				FrmEVT_RXCHAR_Return.Enabled = true;
-				for (short i = 0; i <= 5; i++)
-				{
-					OpEVT_RXCHAR_Return[i].Enabled = true;
-				}
-			}
-			else
-			{
-				for (short i = 0; i <= 9; i++)
-				{
-					cepCheck[i].Enabled = true;
-				}
-				if (cepCheck[0].CheckState == System.Windows.Forms.CheckState.Checked)
-				{
-					FrmEVT_RXCHAR_Return.Enabled = true;
-					
-					for (short i = 0; i <= 5; i++)
-					{
-						OpEVT_RXCHAR_Return[i].Enabled = true;
-					}
-				}
-				else
-				{
-					FrmEVT_RXCHAR_Return.Enabled = false;
-					
-					for (short i = 0; i <= 5; i++)
-					{
-						OpEVT_RXCHAR_Return[i].Enabled = false;
-					}
-				}
-			}
-		}
-		
-		private void ChkSendDataBCC_CheckStateChanged(object eventSender, System.EventArgs eventArgs)
-		{
-			if (ChkSendDataBCC.CheckState == CheckState.Checked)
-			{
-				rdbcchfiACKJudge.Text = Conversions.ToString(0);
-			}
-			else if (ChkSendDataBCC.CheckState == CheckState.Unchecked)
-			{
-				rdbcchfiACKJudge.Text = Conversions.ToString(1);
-			}
-		}
-		
-		private void OpSendDataBCC_CheckedChanged(object eventSender, System.EventArgs eventArgs)
-		{
-			if (((RadioButton) eventSender).Checked)
-			{
-				short Index = OpSendDataBCC.GetIndex((RadioButton) eventSender);
-				
-				if (OpSendDataBCC[1].Checked)
-				{
-					sdbccACKCount.Text = Conversions.ToString(1);
-				}
-				else if (OpSendDataBCC[2].Checked)
-				{
-					sdbccACKCount.Text = Conversions.ToString(0);
-				}
-				else if (OpSendDataBCC[3].Checked)
-				{
-					Interaction.MsgBox("事前にコールバック関数のレスポンス関数を指定してください", MsgBoxStyle.OkOnly, "コールバック関数設定警告");
-					SSTab1.SelectedIndex = 4;
-					OpEVT_RXCHAR_Return[4].Checked = true;
-					OpEVT_RXCHAR_Return[4].Focus();
-				}
-			}
-		}
-		
-		private void rbepCheckALL_CheckStateChanged(System.Object eventSender, System.EventArgs eventArgs)
-		{
-			if (rbepCheckALL.CheckState == System.Windows.Forms.CheckState.Checked)
-			{
-				
-				for (short i = 0; i <= 7; i++)
-				{
-					rbepCheck[i].Enabled = false;
-				}
-			}
-			else
-			{
-				
-				for (short i = 0; i <= 7; i++)
-				{
-					rbepCheck[i].Enabled = true;
-				}
-			}
-		}
-		
-		private void repCheckAll_CheckStateChanged(System.Object eventSender, System.EventArgs eventArgs)
-		{
-			if (repCheckAll.CheckState == System.Windows.Forms.CheckState.Checked)
-			{
-				
-				for (short i = 0; i <= 9; i++)
-				{
-					repCheck[i].Enabled = false;
-				}
-			}
-			else
-			{
-				
-				for (short i = 0; i <= 9; i++)
-				{
-					repCheck[i].Enabled = true;
-				}
-			}
-		}
-		
-		private void sbdqSendData_TextChanged(object eventSender, System.EventArgs eventArgs)
-		{
-			sbdqSendDataLen.Text = Conversions.ToString(Strings.Len(sbdqSendData.Text) / 2.0d);
-			ToolTip1.SetToolTip(sbdqSendData, sbdqSendData.Text);
-			if (Operators.CompareString(Strings.Left(sbdqSendData.Text, 2), "16", false) == 0)
-			{
-				CheckUHF.CheckState = CheckState.Checked;
-			}
-			else
-			{
-				CheckUHF.CheckState = CheckState.Unchecked;
+				RadioButton option = Put(new RadioButton(), parent, null, x + dx * i, y + dy * i, dx > 0 ? dx : 200);
+				option.Text = texts[i];
+				option.Checked = i == 0;
+				array.SetIndex(option, i);
 			}
 		}
 	}
